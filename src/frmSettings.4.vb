@@ -1,0 +1,211 @@
+Imports WMPLib
+
+
+Partial Public Class frmSettings
+    Inherits System.Windows.Forms.Form
+
+    Public Delegate Sub ComPortChangedEventHandler(ByVal pNewComport As String)
+
+    Private m_CurrentPlaylist As IWMPPlaylist
+
+
+    Private Sub tabSettings_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabSettings.SelectedIndexChanged
+        Try
+            ' And evaluates both sides. The file list is reloaded only when the first tab is
+            ' selected and at least one playlist is listed.
+            If tabSettings.SelectedIndex = 0 And livPlaylists.Items.Count > 0 Then Call LoadFiles(m_CurrentPlaylist)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+
+#Region "SplitContainer"
+    Private Sub SplitContainer1_SplitterMoved(sender As System.Object, e As System.Windows.Forms.SplitterEventArgs) Handles SplitContainer1.SplitterMoved
+        ' Splitter moves raised while bolStartup is True are not saved, so layout during startup
+        ' cannot overwrite the stored distance.
+        If bolStartup = False Then
+            My.Settings.ApplicationSplitterDistance = SplitContainer1.SplitterDistance
+        End If
+    End Sub
+#End Region
+
+
+    Private Sub btnSetTrackVolume_Click(sender As System.Object, e As System.EventArgs) Handles btnSetTrackVolume.Click
+        Try
+            If (livMediaList2.SelectedIndices.Count > 0) Then
+                ' The source URL identifies the file. The same file can appear several times in
+                ' the playlist, and every row showing it is updated below.
+                Dim strSelectedMediaFile As String = m_CurrentPlaylist(livMediaList2.SelectedIndices(0)).sourceURL()
+                myMediaPlayer.SetTrackVolume(False)
+                ' The cell shows whatever UserCurrentVolume holds after SetTrackVolume(False)
+                ' returns.
+                Dim strVolume As String = My.Settings.UserCurrentVolume
+
+
+                livMediaList2.SelectedItems(0).SubItems(2).Text = strVolume
+
+                ' Every entry with the same source URL gets the same volume text. Index 99 and
+                ' above are skipped; the songlist window also stops at index 98.
+                For intIndex = 0 To (m_CurrentPlaylist.count() - 1)
+                    If (m_CurrentPlaylist(intIndex).sourceURL = strSelectedMediaFile) Then
+                        If (intIndex < 99) Then livMediaList2.Items(intIndex).SubItems(2).Text = strVolume
+                    End If
+                Next
+
+                btnRemoveTrackVolume.Enabled = True
+                btnRemoveTrackVolume.Visible = True
+                btnSetTrackVolume.Visible = False
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub btnRemoveTrackVolume_Click(sender As System.Object, e As System.EventArgs) Handles btnRemoveTrackVolume.Click
+        Try
+            If (livMediaList2.SelectedIndices.Count > 0) Then
+                Dim strVolume As String = String.Empty
+                Dim strSelectedMediaFile As String = m_CurrentPlaylist(livMediaList2.SelectedIndices(0)).sourceURL()
+
+                ' SetTrackVolume(True) is called only when a volume is shown. An empty cell still
+                ' gets the cell and buttons reset.
+                If (livMediaList2.SelectedItems(0).SubItems(2).Text.Length > 0) Then
+                    myMediaPlayer.SetTrackVolume(True)
+                End If
+                livMediaList2.SelectedItems(0).SubItems(2).Text = strVolume
+
+                ' Clears the volume text on every row of the same file, within the same 99-row
+                ' limit as setting it.
+                For intIndex = 0 To (m_CurrentPlaylist.count() - 1)
+                    If (m_CurrentPlaylist(intIndex).sourceURL = strSelectedMediaFile) Then
+                        If (intIndex < 99) Then livMediaList2.Items(intIndex).SubItems(2).Text = strVolume
+                    End If
+                Next
+
+                btnRemoveTrackVolume.Enabled = False
+                btnRemoveTrackVolume.Visible = False
+                btnSetTrackVolume.Visible = True
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub btnSwitchAutoPlay_Click(sender As System.Object, e As System.EventArgs) Handles btnSwitchAutoPlay.Click
+        Try
+            If (livMediaList2.SelectedIndices.Count > 0) Then
+                ' Only "", "1" and "0" map to a cell text, the same as in the songlist window. Any
+                ' other result leaves the cell unchanged.
+                Dim strPlayNextMode As String = myMediaPlayer.SetTrackPlayNextMode()
+
+                If (strPlayNextMode = "") Then
+                    livMediaList2.SelectedItems(0).SubItems(4).Text = ""
+                ElseIf (strPlayNextMode = "1") Then
+                    livMediaList2.SelectedItems(0).SubItems(4).Text = "Yes"
+                ElseIf (strPlayNextMode = "0") Then
+                    livMediaList2.SelectedItems(0).SubItems(4).Text = "No"
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub btnSetKeyCode_Click(sender As System.Object, e As System.EventArgs) Handles btnSetKeyCode.Click
+        Try
+            Dim bolKeycodeValid As Boolean = False
+
+            If (livMediaList2.SelectedIndices.Count > 0) Then
+                Dim strSourceKeyCode As String = livMediaList2.SelectedItems(0).SubItems(5).Text
+                Dim strKeyCode As String = ""
+
+                ' Re-prompts until the entry is accepted or the dialog is cancelled.
+                While (bolKeycodeValid = False)
+                    Dim frmInputBox As New frmInputBox("Play Track", "Keycode", strSourceKeyCode)
+                    If (frmInputBox.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
+                        strKeyCode = frmInputBox.DefaultValue
+                        ' Entries are stored normalized: " a b " becomes "AB".
+                        strKeyCode = UCase(strKeyCode.Trim())
+                        strKeyCode = Replace(strKeyCode, " ", "")
+
+                        ' An empty entry clears the key code without validation.
+                        If (strKeyCode = "") Then
+                            myMediaPlayer.SetTrackKeyCode(strKeyCode)
+                            livMediaList2.SelectedItems(0).SubItems(5).Text = strKeyCode
+                            bolKeycodeValid = True
+                        Else
+                            If (ValidateKeyCodes(strKeyCode) = True) Then
+                                myMediaPlayer.SetTrackKeyCode(strKeyCode)
+                                livMediaList2.SelectedItems(0).SubItems(5).Text = strKeyCode
+                                bolKeycodeValid = True
+                            Else
+                                ' A rejected entry is shown again as the default in the next
+                                ' prompt.
+                                strSourceKeyCode = strKeyCode
+                                bolKeycodeValid = False
+                            End If
+                        End If
+
+                    Else
+                        ' Cancel ends the loop and keeps the current key code.
+                        bolKeycodeValid = True
+                    End If
+                End While
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
+    End Sub
+
+    Private Sub btnCopyPlaylist_Click(sender As System.Object, e As System.EventArgs) Handles btnCopyPlaylist.Click
+        Dim strPlaylistName As String = ""
+        Dim bolPlaylistNameExists As Boolean = False
+
+        Dim pPlaylist As IWMPPlaylist
+        Try
+            strPlaylistName = "Playlist"
+            ' After the inversion below, the flag means "name is usable". The loop repeats while
+            ' the name is longer than 25 characters or already exists.
+            Do Until (bolPlaylistNameExists = True)
+                strPlaylistName = InputBox("Title of new playlist (max. lenght 25):", "New playlist", GetNextPlaylistName())
+
+                If (strPlaylistName.Length > 25) Then
+                    bolPlaylistNameExists = False
+                Else
+                    'Check, if playlist name is still valid
+                    bolPlaylistNameExists = PlaylistNameExists(strPlaylistName)
+                    ' An empty name leaves the loop only if PlaylistNameExists returns False for
+                    ' it. The length check below then skips creation.
+                    bolPlaylistNameExists = Not (bolPlaylistNameExists)
+                End If
+            Loop
+
+            If (strPlaylistName.Length > 0) Then
+                'Now create new playlist and copy tracks of selected one
+                Try
+                    ' The stored playlist name carries PlaylistPrefix; the user never types it.
+                    pPlaylist = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.newPlaylist(My.Settings.PlaylistPrefix & strPlaylistName)
+                Catch ex As Exception
+                    'Nothing to do
+                End Try
+
+
+                ' Copies the entries of the playlist currently shown, in order, into the new
+                ' playlist.
+                For intIndex = 0 To (m_CurrentPlaylist.count() - 1)
+                    Dim pMediaCopy As IWMPMedia = m_CurrentPlaylist(intIndex)
+                    pPlaylist.appendItem(pMediaCopy)
+                Next
+
+                ' The copy becomes the player's current playlist.
+                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = pPlaylist
+
+                LoadPlaylists(My.Settings.PlaylistPrefix & strPlaylistName)
+            End If
+        Catch ex As Exception
+            ' Any failure while copying still reloads the playlist list with the intended name.
+            LoadPlaylists(My.Settings.PlaylistPrefix & strPlaylistName)
+        End Try
+    End Sub
+End Class
