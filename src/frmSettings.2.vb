@@ -581,34 +581,27 @@ Partial Public Class frmSettings
     End Sub
 
     ''' <summary>
-    ''' Control numbers 8 and 7 are fixed here. The button Tag is passed as the second argument.
+    ''' Each Test button runs its remote button (the Tag) through the panel, the same way as a
+    ''' button received on the serial port.
     ''' </summary>
     Private Sub btnTest1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest1.Click
-        SendCommand(8, btnTest1.Tag)
+        PlayernPanel.RunButton(btnTest1.Tag)
     End Sub
 
     Private Sub btnTest2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest2.Click
-        SendCommand(7, btnTest2.Tag)
+        PlayernPanel.RunButton(btnTest2.Tag)
     End Sub
 
     Private Sub btnTest3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest3.Click
-        ' Controls 3 to 5 are only sent when UserCurrentTrack is not 0, using whatever command is
-        ' stored for each control.
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl3, btnTest3.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest3.Tag)
     End Sub
 
     Private Sub btnTest4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest4.Click
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl4, btnTest4.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest4.Tag)
     End Sub
 
     Private Sub btnTest5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTest5.Click
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl5, btnTest5.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest5.Tag)
     End Sub
 
 #End Region

@@ -16,99 +16,44 @@ Partial Public Class frmSettings
 
     Private Sub btnTest6_Click(sender As System.Object, e As System.EventArgs) Handles btnTest6.Click
 
-        ' The test runs only while UserCurrentTrack is non-zero; otherwise the click does nothing.
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl6, btnTest6.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest6.Tag)
     End Sub
 
     Private Sub btnTest7_Click(sender As System.Object, e As System.EventArgs) Handles btnTest7.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl7, btnTest7.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest7.Tag)
     End Sub
 
     Private Sub btnTest8_Click(sender As System.Object, e As System.EventArgs) Handles btnTest8.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl8, btnTest8.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest8.Tag)
     End Sub
 
     Private Sub btnTest9_Click(sender As System.Object, e As System.EventArgs) Handles btnTest9.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl9, btnTest9.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest9.Tag)
     End Sub
 
     Private Sub btnTest10_Click(sender As System.Object, e As System.EventArgs) Handles btnTest10.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl10, btnTest10.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest10.Tag)
     End Sub
 
     Private Sub btnTest11_Click(sender As System.Object, e As System.EventArgs) Handles btnTest11.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl11, btnTest11.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest11.Tag)
     End Sub
 
     Private Sub btnTest12_Click(sender As System.Object, e As System.EventArgs) Handles btnTest12.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl12, btnTest12.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest12.Tag)
     End Sub
 
     Private Sub btnTest100_Click(sender As Object, e As EventArgs) Handles btnTest100.Click
 
-        If My.Settings.UserCurrentTrack <> 0 Then
-            SendCommand(My.Settings.ApplicationControl100, btnTest100.Tag)
-        End If
+        PlayernPanel.RunButton(btnTest100.Tag)
 
     End Sub
-
-    ''' <summary>
-    ''' The button's Tag holds its remote button number, which picks the shortcut to send.
-    ''' </summary>
-    Private Sub SendCommand(ByVal pCommand As Integer, ByVal intButtonNo As Integer)
-
-        Try
-
-            ' Values under 1000 are player commands; 1000 and up mean the button only sends its
-            ' keyboard shortcut.
-            If pCommand < 1000 Then
-                ' Only buttons above 2 flash the panel, and only while ApplicationInvertTimer is
-                ' above zero.
-                If intButtonNo > 2 And My.Settings.ApplicationInvertTimer > 0 Then
-                    PlayernPanel.InvertColor(True)
-                End If
-                Me.myMediaPlayer.Command(pCommand, False, Nothing)
-                ' Buttons 3 to 99 also send their own shortcut after the player command; buttons
-                ' 1, 2 and 100 send none.
-                If intButtonNo > 2 And intButtonNo < 100 Then
-                    PlayernPanel.SimulateKeyInput(intButtonNo, False, "")
-                End If
-            Else
-
-                If My.Settings.ApplicationInvertTimer > 0 Then
-                    PlayernPanel.InvertColor(True)
-                End If
-                PlayernPanel.SimulateKeyInput(intButtonNo, True, "")
-
-            End If
-
-
-        Catch ex As Exception
-            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        End Try
-
-    End Sub
-
 
     Private Sub LoadPcControl()
         ' Only remote buttons 3 to 12 can have shortcuts, one row each, in this order.

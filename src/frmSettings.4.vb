@@ -7,6 +7,7 @@ Partial Public Class frmSettings
     Public Delegate Sub ComPortChangedEventHandler(ByVal pNewComport As String)
 
     Private m_CurrentPlaylist As IWMPPlaylist
+    Private m_CurrentPlaylistCollection As IWMPPlaylistArray
 
 
     Private Sub tabSettings_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabSettings.SelectedIndexChanged
