@@ -810,7 +810,6 @@ Public Class clsMediaPlayer
                     StopTrack()
                     VolumeSet(My.Settings.UserFadePeakStartVolume, True)
                 Case PlayerCommands.cFadeIn
-                    StopTrack()
                     VolumeSet(My.Settings.UserFadePeakStartVolume, True)
                 Case PlayerCommands.cFadeOut_FadeIn
 
@@ -1052,8 +1051,8 @@ Public Class clsMediaPlayer
 
             LaunchSettingEvent()
 
-            ' Only MediaPlayer has a PlayStateChange handler, so the state after the swap is
-            ' reported by hand.
+            ' The outgoing player's stop was reported while it was still current, so the state
+            ' after the swap is reported by hand.
             RaiseEvent PlayerPlayStateChanged(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState)
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -1061,7 +1060,7 @@ Public Class clsMediaPlayer
     End Sub
 #End Region
 
-    Private Sub MediaPlayer_CurrentPlaylistChange1(ByVal change As WMPLib.WMPPlaylistChangeEventType) Handles MediaPlayer.CurrentPlaylistChange
+    Private Sub MediaPlayer_CurrentPlaylistChange1(ByVal change As WMPLib.WMPPlaylistChangeEventType) Handles MediaPlayer.CurrentPlaylistChange, Mediaplayer2.CurrentPlaylistChange
         RaiseEvent PlayerCurrentPlaylistChanged(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentPlaylist)
     End Sub
 
@@ -1069,7 +1068,7 @@ Public Class clsMediaPlayer
     ''' Reports the state of CurrentMediaPlayer, which is not always the instance that raised the
     ''' event.
     ''' </summary>
-    Private Sub MediaPlayer_PlayStateChange1(ByVal NewState As Integer) Handles MediaPlayer.PlayStateChange
+    Private Sub MediaPlayer_PlayStateChange1(ByVal NewState As Integer) Handles MediaPlayer.PlayStateChange, Mediaplayer2.PlayStateChange
         RaiseEvent PlayerPlayStateChanged(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState)
     End Sub
 

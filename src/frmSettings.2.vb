@@ -264,9 +264,9 @@ Partial Public Class frmSettings
             Dim lMedia As IWMPMedia
 
             For Each lFilename In importdiag.FileNames
-                ' Keeps the folder with its trailing backslash. With several files the last one's
+                ' Keeps the folder with its trailing separator. With several files the last one's
                 ' folder is stored.
-                My.Settings.ImportPath = Mid(lFilename, 1, InStrRev(lFilename, "\"))
+                My.Settings.ImportPath = Mid(lFilename, 1, InStrRev(lFilename, IO.Path.DirectorySeparatorChar))
 
 
                 lMedia = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).newMedia("file:///" & lFilename)

@@ -101,9 +101,10 @@ Public Class frmSonglist
                     pListviewItem.SubItems.Add(pMedia.getItemInfo("UserCustom1"))
                     pListviewItem.SubItems.Add(pMedia.durationString)
 
-                    Dim strItemPlayNext = pMedia.getItemInfo("UserCustom2")
+                    ' UserCustom2 holds "mode|keycode"; the mode is shown.
+                    Dim strItemPlayNext = Split(pMedia.getItemInfo("UserCustom2"), "|")(0)
 
-                    ' A value other than "", "1" or "0" adds no sub-item, so that row's "Play
+                    ' A mode other than "", "1" or "0" adds no sub-item, so that row's "Play
                     ' next" cell stays empty.
                     If (strItemPlayNext = "") Then
                         pListviewItem.SubItems.Add("")
