@@ -317,8 +317,9 @@ Public Class clsMediaPlayer
                 End If
             Else
                 ' At the end of the list, polling stops so the autoplay timer does not keep
-                ' calling PlayNext.
+                ' calling PlayNext, and no later skip starts playback because of this one.
                 m_timAutoplayNextTimer.Stop()
+                m_bolIsPlaying = False
             End If
 
         Catch err As Exception
@@ -767,11 +768,13 @@ Public Class clsMediaPlayer
                 RaiseEvent PlayerPeakComplete(m_strTimerFunction)
             ElseIf m_strTimerFunction = "--" Then
                 If m_bolPeakReverse = False Then
-                    VolumeDecrease(1, False)
-
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = My.Settings.UserFadePeakStartVolume Then
+                    ' Checked before stepping, so a peak that started at its own target (volume
+                    ' 100) ends instead of ramping down to 0.
+                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume <= My.Settings.UserFadePeakStartVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
+                    Else
+                        VolumeDecrease(1, False)
                     End If
                 Else
                     If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = My.Settings.UserFadePeakStartVolume Then
@@ -914,9 +917,10 @@ Public Class clsMediaPlayer
         Try
             m_intPeakVolume = CInt(pCalculateVolume * ((CDbl(My.Settings.ApplicationPeakIncrease) / 100) + 1))
 
-            ' The cap keeps the target reachable. Example: volume 90 with +20 gives 108, cut to
-            ' 100, so 10 steps.
+            ' The caps keep the target reachable. Example: volume 90 with +20 gives 108, cut to
+            ' 100, so 10 steps; a dip below -100 % stops at 0.
             If m_intPeakVolume > 100 Then m_intPeakVolume = 100
+            If m_intPeakVolume < 0 Then m_intPeakVolume = 0
 
             ' If the peak equals the start volume (volume 0, volume already 100, or increase 0),
             ' the division gives infinity. CInt then throws, and the catch falls back to 100 ms.
@@ -1081,7 +1085,8 @@ Public Class clsMediaPlayer
     ''' <summary>
     ''' A stored playlist index that no longer exists falls back to playlist 0. A track number that
     ''' is 0 or out of range resets to track 1. An empty playlist sets track 0 and index -1. No
-    ''' playlists at all sets the playlist index to -1 as well.
+    ''' playlists at all sets the playlist index to -1 as well, and the player's own empty
+    ''' playlist becomes the current one.
     ''' </summary>
     Private Sub LoadCurrentPlaylistandTrack()
         Try
@@ -1117,6 +1122,7 @@ Public Class clsMediaPlayer
                 End If
             Else
                 My.Settings.UserCurrentPlaylistIndex = -1
+                m_CurrentPlaylist = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentPlaylist
                 My.Settings.UserCurrentTrack = 0
                 m_intCurrentMediaIndex = -1
                 My.Settings.UserMaxTrack = 0

@@ -25,6 +25,9 @@ Public Class PanelTests
                    Ui.Start()
                    Assert.Equal(-1, Ui.Player.CurrentPlaylistIndex)
                    Assert.Equal("00", Ui.Panel.txtTrack.Text)
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cSkipNext)
+                   Ui.Panel.btnSonglist.PerformClick()
+                   Assert.Empty(Ui.Messages)
 
                    Ui.Start(3, 2)
                    My.Settings.UserCurrentPlaylistIndex = 1

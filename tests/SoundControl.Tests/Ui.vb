@@ -13,6 +13,7 @@ Friend Module Ui
     Private ReadOnly m_Answered As New HashSet(Of Form)
     Friend ReadOnly Messages As New List(Of String)
     Friend WavFolder As String
+    Private m_strRoot As String
 
     ''' <summary>
     ''' Runs pAction on the UI thread and passes on its exception.
@@ -34,8 +35,7 @@ Friend Module Ui
         Dim evtReady As New Threading.ManualResetEvent(False)
         Dim thrUi As New Threading.Thread(Sub()
                                               Dim strRoot As String = Path.Combine(Path.GetTempPath(), "SoundControl.Tests." & Guid.NewGuid().ToString("N"))
-                                              WavFolder = Path.Combine(strRoot, "Music")
-                                              Directory.CreateDirectory(WavFolder)
+                                              m_strRoot = strRoot
                                               Environment.SetEnvironmentVariable("WMPLIB_LIBRARY", Path.Combine(strRoot, "Library"))
                                               m_Marshal = New Control()
                                               m_Marshal.CreateControl()
@@ -53,11 +53,14 @@ Friend Module Ui
 
 #Region "Program"
     ''' <summary>
-    ''' Starts the program afresh: default settings, a media library of playlists "List 1",
-    ''' "List 2", ... with the given numbers of one-minute tracks, then the panel.
+    ''' Starts the program afresh: default settings, a new music folder, a media library of
+    ''' playlists "List 1", "List 2", ... with the given numbers of one-minute tracks, then the
+    ''' panel.
     ''' </summary>
     Friend Sub Start(ByVal ParamArray pTrackCounts() As Integer)
         StopProgram()
+        WavFolder = Path.Combine(m_strRoot, "Music" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(WavFolder)
         My.Settings.Reset()
         My.Settings.ImportPath = WavFolder & Path.DirectorySeparatorChar
         Messages.Clear()
@@ -188,12 +191,16 @@ Friend Module Ui
             If frm.Modal AndAlso frm.Visible AndAlso m_Answered.Add(frm) Then
                 Dim fldText As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(frm.Text & ": " & If(fldText Is Nothing, "", CStr(fldText.GetValue(frm))))
-                Try
-                    If m_Answers.Count > 0 Then m_Answers.Dequeue()(frm) Else frm.Close()
-                Catch ex As Exception
-                    Messages.Add("answer failed: " & ex.Message)
-                    frm.Close()
-                End Try
+                ' Answered after this tick, so a dialog that the answer opens gets its own tick.
+                Dim actAnswer As Action(Of Form) = If(m_Answers.Count > 0, m_Answers.Dequeue(), Sub(f) f.Close())
+                frm.BeginInvoke(New MethodInvoker(Sub()
+                                                      Try
+                                                          actAnswer(frm)
+                                                      Catch ex As Exception
+                                                          Messages.Add("answer failed: " & ex.Message)
+                                                          frm.Close()
+                                                      End Try
+                                                  End Sub))
                 Exit Sub
             End If
         Next
