@@ -10,6 +10,8 @@ Public Class PlayernPanel
     ''' </summary>
     Private m_strReceived As String = ""
     Private m_bolInverted As Boolean = False
+    Private m_frmOptions As frmSettings
+    Private m_frmSonglist As frmSonglist
 
 #Region "Form Events"
     Private Sub PlayernPanel_Load(sender As Object, e As System.EventArgs) Handles Me.Load
@@ -21,18 +23,35 @@ Public Class PlayernPanel
     End Sub
 
     Private Sub btnOptions_Click(sender As Object, e As System.EventArgs) Handles btnOptions.Click
-        Dim frmOptions As New frmSettings(myMediaPlayer)
-        AddHandler frmOptions.ComPortChanged, AddressOf frmOptions_ComPortChanged
-        frmOptions.Show(Me)
+        If m_frmOptions Is Nothing Then
+            m_frmOptions = New frmSettings(myMediaPlayer) With {.Owner = Me}
+            AddHandler m_frmOptions.ComPortChanged, AddressOf frmOptions_ComPortChanged
+            AddHandler m_frmOptions.FormClosing, AddressOf Window_FormClosing
+        End If
+        m_frmOptions.Show()
     End Sub
 
     ''' <summary>
     ''' The songlist opens with the size and place it had when it was last closed.
     ''' </summary>
     Private Sub btnSonglist_Click(sender As Object, e As System.EventArgs) Handles btnSonglist.Click
-        Dim frmList As New frmSonglist(myMediaPlayer)
-        frmList.SetBounds(My.Settings.frmPlaylistLeft, My.Settings.frmPlaylistTop, My.Settings.frmPlaylistWidth, My.Settings.frmPlaylistHeight)
-        frmList.Show(Me)
+        If m_frmSonglist Is Nothing Then
+            m_frmSonglist = New frmSonglist(myMediaPlayer) With {.Owner = Me}
+            AddHandler m_frmSonglist.FormClosing, AddressOf Window_FormClosing
+        End If
+        m_frmSonglist.SetBounds(My.Settings.frmPlaylistLeft, My.Settings.frmPlaylistTop, My.Settings.frmPlaylistWidth, My.Settings.frmPlaylistHeight)
+        m_frmSonglist.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Options and the songlist handle the player's events for as long as they exist, so the user's
+    ''' close only hides them; they close with the panel.
+    ''' </summary>
+    Private Sub Window_FormClosing(sender As Object, e As FormClosingEventArgs)
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            CType(sender, Form).Hide()
+        End If
     End Sub
 #End Region
 

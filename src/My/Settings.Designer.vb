@@ -712,7 +712,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
-         Global.System.Configuration.DefaultSettingValueAttribute("110")> _
+         Global.System.Configuration.DefaultSettingValueAttribute("170")> _
         Public Property frmPlaylistTop() As Integer
             Get
                 Return CType(Me("frmPlaylistTop"), Integer)

@@ -72,6 +72,7 @@ Public Class PanelTests
 
                    frmList.SetBounds(40, 50, 400, 300)
                    frmList.Close()
+                   Ui.OpenOptions()
                    Ui.Panel.btnSonglist.PerformClick()
                    Assert.Equal(New Rectangle(40, 50, 400, 300), Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().Bounds)
                    Assert.Empty(Ui.Messages)
