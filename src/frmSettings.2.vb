@@ -149,6 +149,8 @@ Partial Public Class frmSettings
                 bolIsNewPlaylist = True
 
                 importdiag.ShowDialog()
+                ' Also cleared when the import was cancelled and FileOk never ran.
+                bolIsNewPlaylist = False
 
                 LoadPlaylists(My.Settings.PlaylistPrefix & lPlaylistName)
             End If
@@ -262,6 +264,7 @@ Partial Public Class frmSettings
         Try
             Dim lFilename As String
             Dim lMedia As IWMPMedia
+            Dim lInserted As Integer = 0
 
             For Each lFilename In importdiag.FileNames
                 ' Keeps the folder with its trailing separator. With several files the last one's
@@ -277,9 +280,10 @@ Partial Public Class frmSettings
                     ' Resetting to 0 makes the reload select the first row.
                     myMediaPlayer.CurrentTrackNo = 0
                 ElseIf livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices.Count > 0 Then
-                    ' Inserts right after the selected row. Selected index 2 (track 3) inserts at
-                    ' index 3.
-                    CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.insertItem(livMediaList2.SelectedIndices(0) + 1, lMedia)
+                    ' Inserts right after the selected row, in the chosen order. Selected index 2
+                    ' (track 3) inserts at index 3, the next file at index 4.
+                    CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.insertItem(livMediaList2.SelectedIndices(0) + 1 + lInserted, lMedia)
+                    lInserted += 1
                 Else
                     CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.appendItem(lMedia)
                     myMediaPlayer.CurrentTrackNo = 0

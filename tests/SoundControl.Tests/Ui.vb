@@ -95,6 +95,9 @@ Friend Module Ui
     Private Sub StopProgram()
         If m_Panel Is Nothing OrElse m_Panel.IsDisposed Then Exit Sub
         Player.Command(clsMediaPlayer.PlayerCommands.cStop, True)
+        For Each frmOwned As Form In m_Panel.OwnedForms
+            frmOwned.Dispose()
+        Next
         m_Panel.Close()
         Pump(50)
     End Sub
@@ -186,11 +189,16 @@ Friend Module Ui
                           End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Keeps "title: message" of a message box, "title: entry shown" of another dialog.
+    ''' </summary>
     Private Sub AnswerDialogs(ByVal sender As Object, ByVal e As EventArgs)
         For Each frm As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If frm.Modal AndAlso frm.Visible AndAlso m_Answered.Add(frm) Then
+                ' Mono shows the file dialog in the same window each time.
+                AddHandler frm.VisibleChanged, Sub() If Not frm.Visible Then m_Answered.Remove(frm)
                 Dim fldText As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                Messages.Add(frm.Text & ": " & If(fldText Is Nothing, "", CStr(fldText.GetValue(frm))))
+                Messages.Add(frm.Text & ": " & If(fldText Is Nothing, AllControls(frm).OfType(Of TextBox).Select(Function(t) t.Text).FirstOrDefault(), CStr(fldText.GetValue(frm))))
                 ' Answered after this tick, so a dialog that the answer opens gets its own tick.
                 Dim actAnswer As Action(Of Form) = If(m_Answers.Count > 0, m_Answers.Dequeue(), Sub(f) f.Close())
                 frm.BeginInvoke(New MethodInvoker(Sub()
