@@ -245,6 +245,8 @@ Public Class PlayerTests
                    Assert.True(Ui.WaitFor(Function() Not Playing(), 20000))
                    Assert.Equal(3, Track())
                    Assert.Equal(50, Vol())
+                   ' The panel shows the stop of the second instance.
+                   Assert.Equal(Color.FromArgb(220, 0, 0).ToArgb(), CType(Ui.Panel.picPlayState.Image, Bitmap).GetPixel(8, 8).ToArgb())
                    Assert.Empty(Ui.Messages)
                End Sub)
     End Sub
