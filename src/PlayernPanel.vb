@@ -212,7 +212,8 @@ Public Class PlayernPanel
 
     Private Sub timReceive_Tick(sender As Object, e As System.EventArgs) Handles timReceive.Tick
         Try
-            m_strReceived &= serRemote.ReadExisting()
+            ' Mono's ReadExisting waits for data when none has arrived.
+            If serRemote.BytesToRead > 0 Then m_strReceived &= serRemote.ReadExisting()
             Dim arrLines() As String = Split(Replace(m_strReceived, vbCr, vbLf), vbLf)
             m_strReceived = arrLines(arrLines.Length - 1)
             For intIndex As Integer = 0 To arrLines.Length - 2

@@ -117,6 +117,8 @@ Public Class PanelTests
                    Assert.Equal(strPort, My.Settings.ApplicationComPort)
                    Assert.True(Ui.Panel.serRemote.IsOpen OrElse Ui.WaitFor(Function() Ui.Messages.Count > 0, 1000))
                    Assert.Equal(strPort, Ui.Panel.serRemote.PortName)
+                   ' Reading a port where nothing arrived goes on.
+                   Ui.Pump(700)
                    frmOptions.Close()
                    Assert.Equal(0, Ui.OpenOptions().cmbComPort.SelectedIndex)
                End Sub)
