@@ -15,8 +15,9 @@ Public Class PlayernPanel
 
 #Region "Form Events"
     Private Sub PlayernPanel_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        ' The player has loaded the saved playlist and track; they are shown as its events show them.
         myMediaPlayer = New clsMediaPlayer
-        myMediaPlayer.RequestPlayerSettingChangedEvent()
+        myMediaPlayer_PlayerSettingsChanged(myMediaPlayer, New clsPlayerSettingsEventArgs)
         myMediaPlayer_PlayerPlayStateChanged(CType(myMediaPlayer.CoreMediaPlayer, WMPLib.IWMPPlayer4).playState)
 
         OpenComPort(My.Settings.ApplicationComPort)
