@@ -471,6 +471,8 @@ Public Class clsMediaPlayer
     Public Sub StopTrack()
         Try
             CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.stop()
+            ' A stop ends the "was playing" carry-over (e.g. Skip previous's), so a skip only selects.
+            m_bolIsPlaying = False
 
             If m_timFadeTimer.Enabled = True Or m_bolIsInPeakMode = True Then
                 m_timFadeTimer.Stop()
@@ -724,8 +726,8 @@ Public Class clsMediaPlayer
     End Function
 
     ''' <summary>
-    ''' Each tick moves the volume by exactly 1, so the equality checks against the targets are
-    ''' reached step by step. Which ramp runs is chosen by m_strTimerFunction.
+    ''' Each tick moves the volume by exactly 1. A ramp that may start at or past its target (a volume
+    ''' step in between, a dip that rounds to the start) ends there. m_strTimerFunction picks the ramp.
     ''' </summary>
     Private Sub timFadeTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_timFadeTimer.Tick
         Try
@@ -738,8 +740,8 @@ Public Class clsMediaPlayer
                 End If
             ElseIf m_strTimerFunction = "+" Then
                 ' For a fade in, the target is checked before stepping, so a fade that starts at
-                ' the target ends on the first tick without a change.
-                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = My.Settings.UserFadePeakStartVolume Then
+                ' or above the target ends on the first tick without a step.
+                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume >= My.Settings.UserFadePeakStartVolume Then
                     m_timFadeTimer.Stop()
                     RaiseEvent PlayerFadingComplete(m_strTimerFunction)
                 Else
@@ -758,7 +760,7 @@ Public Class clsMediaPlayer
                 Else
                     VolumeDecrease(1, False)
 
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = m_intPeakVolume Then
+                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume <= m_intPeakVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
                     End If
@@ -777,7 +779,7 @@ Public Class clsMediaPlayer
                         VolumeDecrease(1, False)
                     End If
                 Else
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = My.Settings.UserFadePeakStartVolume Then
+                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume >= My.Settings.UserFadePeakStartVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
                     Else
@@ -1443,7 +1445,6 @@ Public Class clsMediaPlayer
                 m_intLastTrackNo = 0
                 If m_dblCurrentPosition > 0 Then
                     CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.currentPosition = m_dblCurrentPosition
-                    m_bolIsPlaying = True
                     StartTrack()
                 End If
                 m_dblCurrentPosition = -1

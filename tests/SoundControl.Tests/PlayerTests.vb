@@ -407,6 +407,20 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
+    Public Sub Fade_InStartedAboveItsLevelEndsThere()
+        Ui.Run(Sub()
+                   Ui.Start(3, 2)
+                   My.Settings.ApplicationFadeTime = 1
+                   Cmd("Start")
+                   Cmd("VolumeUp")
+                   Cmd("FadeIn")
+                   Assert.True(Ui.WaitFor(Function() Not Fading()), "fade in ran on to " & Vol())
+                   Assert.Equal(50, Vol())
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Peak_EndsAtTheVolumeBoundsAndReturnsToTheStartLevel()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
@@ -435,6 +449,40 @@ Public Class PlayerTests
                    Assert.True(Ui.WaitFor(Function() Vol() = 0, 20000))
                    Assert.True(Ui.WaitFor(Function() Not Fading(), 8000), "the dip stays at 0")
                    Assert.Equal(20, Vol())
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Peak_DipReturnEndsWhenTheHoldRaisedTheVolumePastTheStart()
+        Ui.Run(Sub()
+                   Ui.Start(3, 2)
+                   My.Settings.ApplicationPeakIncrease = -40
+                   My.Settings.ApplicationPeakDuration = 1
+                   My.Settings.ApplicationPeakInDuration = 1
+                   My.Settings.ApplicationVolumeStep = 10
+                   Cmd("Start")
+                   Cmd("Peak")
+                   Assert.True(Ui.WaitFor(Function() CStr(Ui.Field(Ui.Player, "m_strTimerFunction")) = "==", 20000))
+                   Cmd("VolumeUp")
+                   Cmd("VolumeUp")
+                   Cmd("VolumeUp")
+                   Assert.True(Ui.WaitFor(Function() Not Fading()), "the return ran on to " & Vol())
+                   Assert.Equal(60, Vol())
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Peak_DipThatRoundsToTheStartEndsAndComesBack()
+        Ui.Run(Sub()
+                   Ui.Start(3, 2)
+                   My.Settings.ApplicationPeakIncrease = -1
+                   My.Settings.ApplicationPeakDuration = 1
+                   Cmd("Start")
+                   Cmd("Peak")
+                   Assert.True(Ui.WaitFor(Function() Not Fading()), "the dip ran on to " & Vol())
+                   Assert.Equal(50, Vol())
                    Assert.Empty(Ui.Messages)
                End Sub)
     End Sub
@@ -469,6 +517,31 @@ Public Class PlayerTests
                    Assert.Equal(50, Vol())
                    Cmd("Stop")
                    Assert.False(Playing())
+                   Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Skip_OnlySelectsAfterAStopFollowingAJumpReturnOrSkipPrevious()
+        Ui.Run(Sub()
+                   Ui.Start()
+                   UseList("Stopped", 60, 60, 1)
+                   Cmd("Start")
+                   Assert.True(Ui.WaitFor(Function() Ui.Wmp.controls.currentPosition >= 1))
+                   Cmd("Start", 3)
+                   Assert.True(Ui.WaitFor(Function() Track() = 1, 20000))
+                   Cmd("Stop")
+                   Cmd("SkipNext")
+                   Assert.Equal(2, Track())
+                   Assert.False(Playing(), "a skip after the jump's return started the track")
+
+                   ' A stop inside Skip previous's 3 s window.
+                   Cmd("Start")
+                   Cmd("SkipPrevious")
+                   Cmd("Stop")
+                   Cmd("SkipNext")
+                   Assert.Equal(3, Track())
+                   Assert.False(Playing(), "a skip after Skip previous and Stop started the track")
                    Assert.Empty(Ui.Messages)
                End Sub)
     End Sub
