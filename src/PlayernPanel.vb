@@ -24,10 +24,9 @@ Public Class PlayernPanel
     End Sub
 
     Private Sub btnOptions_Click(sender As Object, e As System.EventArgs) Handles btnOptions.Click
-        If m_frmOptions Is Nothing Then
+        If m_frmOptions Is Nothing OrElse m_frmOptions.IsDisposed Then
             m_frmOptions = New frmSettings(myMediaPlayer) With {.Owner = Me}
             AddHandler m_frmOptions.ComPortChanged, AddressOf frmOptions_ComPortChanged
-            AddHandler m_frmOptions.FormClosing, AddressOf Window_FormClosing
         End If
         m_frmOptions.Show()
     End Sub
@@ -36,23 +35,21 @@ Public Class PlayernPanel
     ''' The songlist opens with the size and place it had when it was last closed.
     ''' </summary>
     Private Sub btnSonglist_Click(sender As Object, e As System.EventArgs) Handles btnSonglist.Click
-        If m_frmSonglist Is Nothing Then
+        If m_frmSonglist Is Nothing OrElse m_frmSonglist.IsDisposed Then
             m_frmSonglist = New frmSonglist(myMediaPlayer) With {.Owner = Me}
-            AddHandler m_frmSonglist.FormClosing, AddressOf Window_FormClosing
         End If
         m_frmSonglist.SetBounds(My.Settings.frmPlaylistLeft, My.Settings.frmPlaylistTop, My.Settings.frmPlaylistWidth, My.Settings.frmPlaylistHeight)
         m_frmSonglist.Show()
     End Sub
 
     ''' <summary>
-    ''' Options and the songlist handle the player's events for as long as they exist, so the user's
-    ''' close only hides them; they close with the panel.
+    ''' Mono raises no FormClosing on owned forms when their owner closes, so the panel closes them
+    ''' itself and the songlist saves its place.
     ''' </summary>
-    Private Sub Window_FormClosing(sender As Object, e As FormClosingEventArgs)
-        If e.CloseReason = CloseReason.UserClosing Then
-            e.Cancel = True
-            CType(sender, Form).Hide()
-        End If
+    Private Sub PlayernPanel_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        For Each frmOwned As Form In Me.OwnedForms
+            frmOwned.Close()
+        Next
     End Sub
 #End Region
 
@@ -119,7 +116,7 @@ Public Class PlayernPanel
     End Sub
 
     ''' <summary>
-    ''' The button's Tag holds its remote button number, which picks the shortcut to send.
+    ''' intButtonNo is the remote button's number (1 to 12, 100), which picks the shortcut to send.
     ''' </summary>
     Private Sub SendCommand(ByVal pCommand As Integer, ByVal intButtonNo As Integer)
 

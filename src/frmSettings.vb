@@ -123,6 +123,13 @@ Partial Public Class frmSettings
         Me.Close()
     End Sub
 
+    ''' <summary>
+    ''' A closed window no longer handles the player's events.
+    ''' </summary>
+    Private Sub frmSettings_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        myMediaPlayer = Nothing
+    End Sub
+
     Private Sub SetupImportDialog()
         ' An empty import path falls back to the user's Music folder. That folder is also written
         ' back into the setting, so it is only stored permanently once My.Settings.Save runs.
@@ -133,9 +140,9 @@ Partial Public Class frmSettings
         Else
             importdiag.InitialDirectory = My.Settings.ImportPath
         End If
-        ' The filter accepts only these four extensions, and the user can pick several files at
-        ' once from the dialog.
-        importdiag.Filter = "Music files(*.mp3;*.mp4;*.wma;*.wav)|*.MP3;*.MP4;*.WMA;*.WAV"
+        ' The filter accepts only these four extensions, in either case (Mono's dialog matches
+        ' case-sensitively), and the user can pick several files at once from the dialog.
+        importdiag.Filter = "Music files(*.mp3;*.mp4;*.wma;*.wav)|*.MP3;*.MP4;*.WMA;*.WAV;*.mp3;*.mp4;*.wma;*.wav"
 
         importdiag.Multiselect = True
     End Sub

@@ -40,6 +40,8 @@ Public Class frmSonglist
         My.Settings.frmPlaylistHeight = Me.Height
         My.Settings.frmPlaylistTop = Me.Top
         My.Settings.frmPlaylistLeft = Me.Left
+        ' A closed list no longer follows the player.
+        myMediaPlayer = Nothing
     End Sub
 
     '##################################################################################

@@ -141,8 +141,17 @@ Namespace WMPLib
             Return New Media(bstrURL)
         End Function
 
+        ''' <summary>
+        ''' As an ActiveX control's events come through the message loop, the change reaches the
+        ''' listeners on the UI thread once the call that made it has returned.
+        ''' </summary>
         Friend Sub RaiseCurrentPlaylistChange(ByVal pChange As WMPPlaylistChangeEventType)
-            RaiseEvent CurrentPlaylistChange(pChange)
+            Dim ctxUi As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+            If ctxUi Is Nothing Then
+                RaiseEvent CurrentPlaylistChange(pChange)
+            Else
+                ctxUi.Post(Sub(state) RaiseEvent CurrentPlaylistChange(pChange), Nothing)
+            End If
         End Sub
 
         Friend Property Position As Double

@@ -207,6 +207,42 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub TrackEdits_WithTheSonglistOpen_LeaveNoMessageAndTheSonglistFollows()
+        Ui.Run(Sub()
+                   Ui.Start(3)
+                   Ui.Panel.btnSonglist.PerformClick()
+                   Dim frmList As frmSonglist = Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last()
+                   Dim frm As frmSettings = Ui.OpenOptions()
+                   frm.livMediaList2.Items(2).Selected = True
+                   frm.btnDeleteFile.PerformClick()
+                   Ui.Pump(100)
+                   Assert.Equal({"1;T1;;01:00;", "2;T2;;01:00;"}, Rows(frmList.livSonglist))
+                   Assert.True(frmList.livSonglist.Items(1).Selected)
+
+                   ' A new playlist's import while track 2 is current.
+                   Ui.AnswerText("New")
+                   Ui.AnswerFiles("T3.wav")
+                   frm.btnAddPlaylist.PerformClick()
+                   Ui.Pump(100)
+                   Assert.Equal({"1;T3;;01:00;"}, Rows(frmList.livSonglist))
+                   Assert.True(frmList.livSonglist.Items(0).Selected)
+                   Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith(frmList.Text & ":"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ImportDialog_ListsMusicFilesInEitherCase()
+        Ui.Run(Sub()
+                   Ui.Start(1)
+                   File.Move(Ui.Wav("Upper", 1), Path.Combine(Ui.WavFolder, "Upper.WAV"))
+                   Dim lstListed As New List(Of String)
+                   Ui.AnswerListed(lstListed)
+                   Ui.OpenOptions().btnAddFile.PerformClick()
+                   Assert.Equal({"T1.wav", "Upper.WAV"}, lstListed.OrderBy(Function(n) n))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrackVolume_SetAndRemove_EveryRowOfTheFileFollows()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
@@ -307,6 +343,7 @@ Public Class OptionsTests
                    Assert.Equal("02 02 055", String.Join(" ", frm.txtPlaylist3.Text, frm.txtTrack3.Text, frm.txtVolume3.Text))
                    frm.tabSettings.SelectedTab = frm.tabpRemote
                    Assert.True(frm.picLock1.Visible)
+                   Assert.Equal(255, CType(frm.picLock1.Image, Bitmap).GetPixel(8, 8).A)
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cLock_Unlock)
                    Assert.False(frm.picLock1.Visible)
                End Sub)

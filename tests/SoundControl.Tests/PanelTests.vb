@@ -74,8 +74,53 @@ Public Class PanelTests
                    frmList.Close()
                    Ui.OpenOptions()
                    Ui.Panel.btnSonglist.PerformClick()
-                   Assert.Equal(New Rectangle(40, 50, 400, 300), Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().Bounds)
+                   frmList = Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last()
+                   Assert.Equal(New Rectangle(40, 50, 400, 300), frmList.Bounds)
+
+                   ' Left open when the panel closes, it has the same place after a restart.
+                   frmList.SetBounds(60, 70, 420, 320)
+                   Ui.Restart()
+                   Ui.Panel.btnSonglist.PerformClick()
+                   Assert.Equal(New Rectangle(60, 70, 420, 320), Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().Bounds)
                    Assert.Empty(Ui.Messages)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReopenedWindows_ShowThePlayerAsItIsNow_ClosedOnesLetItGo()
+        Ui.Run(Sub()
+                   Ui.Start(3)
+                   Dim frmOptions As frmSettings = Ui.OpenOptions()
+                   frmOptions.livMediaList2.Items(2).Selected = True
+                   Ui.Panel.btnSonglist.PerformClick()
+                   Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().Close()
+                   frmOptions.Close()
+
+                   Ui.Player.CurrentTrackNo = 1
+                   Ui.Player.SetTrackPlayNextMode()
+                   Ui.Player.CurrentPlaylistIndex = 0
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cSkipNext)
+                   Ui.Pump(100)
+                   Assert.Empty(Ui.Messages)
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cSkipPrevious)
+                   Assert.True(Ui.OpenOptions().livMediaList2.Items(0).Selected)
+                   Ui.Panel.btnSonglist.PerformClick()
+                   Assert.Equal("Yes", Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().livSonglist.Items(0).SubItems(4).Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UnchosenCommand_AfterASaveAndReload_OnlyFlashesThePanel()
+        Ui.Run(Sub()
+                   Ui.Start(3)
+                   My.Settings.Save()
+                   My.Settings.Reload()
+                   Ui.Restart()
+                   Dim colBack As Color = Ui.Panel.BackColor
+                   Ui.Panel.RunButton(3)
+                   Assert.NotEqual(colBack, Ui.Panel.BackColor)
+                   Assert.NotEqual(WMPLib.WMPPlayState.wmppsPlaying, Ui.Wmp.playState)
+                   Assert.Equal("-1", My.Settings.ApplicationControl3)
                End Sub)
     End Sub
 

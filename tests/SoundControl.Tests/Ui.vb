@@ -95,9 +95,6 @@ Friend Module Ui
     Private Sub StopProgram()
         If m_Panel Is Nothing OrElse m_Panel.IsDisposed Then Exit Sub
         Player.Command(clsMediaPlayer.PlayerCommands.cStop, True)
-        For Each frmOwned As Form In m_Panel.OwnedForms
-            frmOwned.Dispose()
-        Next
         m_Panel.Close()
         Pump(50)
     End Sub
@@ -186,6 +183,16 @@ Friend Module Ui
         m_Answers.Enqueue(Sub(frm)
                               AllControls(frm).OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = String.Join(" ", pNames.Select(Function(n) """" & n & """"))
                               AllControls(frm).OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                          End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The next dialog, the file dialog, has the names it lists put in pListed and is cancelled.
+    ''' </summary>
+    Friend Sub AnswerListed(ByVal pListed As List(Of String))
+        m_Answers.Enqueue(Sub(frm)
+                              pListed.AddRange(AllControls(frm).OfType(Of ListView).First().Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                              AllControls(frm).OfType(Of Button).First(Function(b) b.Text = "Cancel").PerformClick()
                           End Sub)
     End Sub
 
