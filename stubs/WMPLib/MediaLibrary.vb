@@ -90,7 +90,7 @@ Namespace WMPLib
 
     ''' <summary>
     ''' A media file. Its item info belongs to the file (sourceURL), not to this object. Duration is
-    ''' read from a WAV file's header and is 0 for other files.
+    ''' read by TagLibSharp and is 0 for a file it cannot read.
     ''' </summary>
     Friend Class Media
         Implements IWMPMedia3
@@ -102,29 +102,13 @@ Namespace WMPLib
         Friend Sub New(ByVal pSource As String, Optional ByVal pName As String = Nothing)
             m_strSource = pSource
             m_strName = If(pName, Path.GetFileNameWithoutExtension(pSource))
-            If pName Is Nothing Then m_dblDuration = WaveDuration(pSource)
+            If pName Is Nothing Then m_dblDuration = FileDuration(pSource)
         End Sub
 
-        Private Shared Function WaveDuration(ByVal pPath As String) As Double
+        Private Shared Function FileDuration(ByVal pPath As String) As Double
             Try
-                Using rdrWave As New BinaryReader(File.OpenRead(pPath))
-                    If New String(rdrWave.ReadChars(4)) <> "RIFF" Then Return 0
-                    rdrWave.ReadInt32()
-                    If New String(rdrWave.ReadChars(4)) <> "WAVE" Then Return 0
-                    Dim intByteRate As Integer = 0
-                    Do While rdrWave.BaseStream.Position + 8 <= rdrWave.BaseStream.Length
-                        Dim strChunk As New String(rdrWave.ReadChars(4))
-                        Dim intSize As Integer = rdrWave.ReadInt32()
-                        If strChunk = "fmt " Then
-                            rdrWave.ReadBytes(8)
-                            intByteRate = rdrWave.ReadInt32()
-                            rdrWave.ReadBytes(intSize - 12)
-                        ElseIf strChunk = "data" Then
-                            Return If(intByteRate > 0, intSize / intByteRate, 0)
-                        Else
-                            rdrWave.ReadBytes(intSize)
-                        End If
-                    Loop
+                Using tagFile As TagLib.File = TagLib.File.Create(pPath)
+                    Return tagFile.Properties.Duration.TotalSeconds
                 End Using
             Catch ex As Exception
             End Try

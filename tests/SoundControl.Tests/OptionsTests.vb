@@ -100,6 +100,23 @@ Public Class OptionsTests
     End Sub
 
     <Fact>
+    Public Sub AddPlaylist_Mp3ShowsItsTimeAndAutoplayMovesOnAtItsEnd()
+        Ui.Run(Sub()
+                   Ui.Start(1)
+                   Process.Start("lame", "--quiet " & Ui.Wav("M", 2) & " " & Path.Combine(Ui.WavFolder, "M.mp3")).WaitForExit()
+                   Dim frm As frmSettings = Ui.OpenOptions()
+                   Ui.AnswerText("Mp3")
+                   Ui.AnswerFiles("M.mp3", "T1.wav")
+                   frm.btnAddPlaylist.PerformClick()
+                   Assert.Equal({"1;M;;00:02;;", "2;T1;;01:00;;"}, Rows(frm.livMediaList2))
+
+                   frm.cmbAutoPlayNext.SelectedIndex = 1
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cStart)
+                   Assert.True(Ui.WaitFor(Function() Ui.Player.CurrentTrackNo = 2 AndAlso Ui.Wmp.playState = WMPLib.WMPPlayState.wmppsPlaying, 10000))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DeletePlaylist_AsksFirstRemovesItsFileAndSelectsThePreviousOne()
         Ui.Run(Sub()
                    Ui.Start(3, 2, 1)
