@@ -662,7 +662,7 @@ Public Class clsMediaPlayer
 
                 LaunchSettingEvent()
 
-                Exit Function
+                Return True
             End If
 
             Return False

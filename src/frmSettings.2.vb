@@ -10,7 +10,7 @@ Partial Public Class frmSettings
 #Region "Playlists"
     ''' <summary>
     ''' Fills the track list from the playlist, one row per track, with columns for number, name,
-    ''' customer (UserCustom1), duration, track volume active and track volume value. Errors are
+    ''' track volume (UserCustom1), duration, play-next mode and key code (UserCustom2). Errors are
     ''' shown in a message box and the wait cursor is reset.
     ''' </summary>
     Private Sub LoadFiles(ByVal pPlaylist As IWMPPlaylist)
@@ -30,14 +30,14 @@ Partial Public Class frmSettings
                 lMediaItem = pPlaylist.Item(lIndex)
                 lListViewItem = New ListViewItem(lIndex + 1)
                 lListViewItem.SubItems.Add(lMediaItem.name)
-                lListViewItem.SubItems.Add(lMediaItem.getItemInfo("UserCustom1")) '///// name customer ///////
+                lListViewItem.SubItems.Add(lMediaItem.getItemInfo("UserCustom1")) '///// track volume ///////
                 lListViewItem.SubItems.Add(lMediaItem.durationString)
-                ltrackvolume = "" '///// track volume active ? //////
-                ltrackvolumevalue = "" '///// track volume value //////
-                ' UserCustom2 holds either just the active flag or "flag|value". For example
-                ' "1|75" shows "Yes" and "75", and "0" alone shows "No" with an empty value
+                ltrackvolume = "" '///// play next mode //////
+                ltrackvolumevalue = "" '///// key code //////
+                ' UserCustom2 holds either just the play-next mode or "mode|key code". For example
+                ' "1|75" shows "Yes" and "75", and "0" alone shows "No" with an empty key code
                 ' column.
-                lMediaName = lMediaItem.getItemInfo("UserCustom2") '///// track volume //////
+                lMediaName = lMediaItem.getItemInfo("UserCustom2") '///// play next mode | key code //////
                 If lMediaName.Length > 0 Then
                     If InStr(lMediaName, "|") = 0 Then
                         ltrackvolume = lMediaName
@@ -68,9 +68,9 @@ Partial Public Class frmSettings
             Next
 
             ' Highlight currenty played item:
-            If livMediaList2.Items.Count > 0 Then
+            If livMediaList2.Items.Count > 0 AndAlso myMediaPlayer.CurrentTrackNo <= livMediaList2.Items.Count Then
                 ' CurrentTrackNo is 1-based. Values below 1 mean no track, so the first row is
-                ' selected instead.
+                ' selected instead. A track past the listed rows selects none.
                 If myMediaPlayer.CurrentTrackNo >= 1 Then
                     livMediaList2.Items(myMediaPlayer.CurrentTrackNo - 1).Selected = True
                 Else

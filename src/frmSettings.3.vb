@@ -551,6 +551,14 @@ ByVal e As System.EventArgs) Handles txtPeakIncrease.LostFocus
 
             End If
 
+            ' The track buttons act on the current track, so its row stays selected when another
+            ' window or the remote changes it; a track past the listed rows selects none.
+            If e.CurrentTrackNo >= 1 AndAlso e.CurrentTrackNo <= livMediaList2.Items.Count Then
+                livMediaList2.Items(e.CurrentTrackNo - 1).Selected = True
+            Else
+                livMediaList2.SelectedItems.Clear()
+            End If
+
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)

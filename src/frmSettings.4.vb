@@ -188,7 +188,8 @@ Partial Public Class frmSettings
                     ' The stored playlist name carries PlaylistPrefix; the user never types it.
                     pPlaylist = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.newPlaylist(My.Settings.PlaylistPrefix & strPlaylistName)
                 Catch ex As Exception
-                    'Nothing to do
+                    ' Passed on to the outer Catch, which shows it.
+                    Throw
                 End Try
 
 
@@ -205,7 +206,9 @@ Partial Public Class frmSettings
                 LoadPlaylists(My.Settings.PlaylistPrefix & strPlaylistName)
             End If
         Catch ex As Exception
-            ' Any failure while copying still reloads the playlist list with the intended name.
+            ' Any failure while creating or copying is shown, then the playlist list is reloaded
+            ' with the intended name.
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             LoadPlaylists(My.Settings.PlaylistPrefix & strPlaylistName)
         End Try
     End Sub

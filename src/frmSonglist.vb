@@ -127,8 +127,11 @@ Public Class frmSonglist
 
             If (livSonglist.Items.Count > 0) Then
                 ' CurrentTrackNo is 1-based: track 3 selects row 2. Selecting it raises
-                ' SelectedIndexChanged, which then finds nothing to change.
-                If (myMediaPlayer.CurrentTrackNo >= 1) Then
+                ' SelectedIndexChanged, which then finds nothing to change. A track past the
+                ' listed rows (a direct jump past track 99) leaves no row selected.
+                If (myMediaPlayer.CurrentTrackNo > livSonglist.Items.Count) Then
+                    livSonglist.SelectedItems.Clear()
+                ElseIf (myMediaPlayer.CurrentTrackNo >= 1) Then
                     livSonglist.Items(myMediaPlayer.CurrentTrackNo - 1).Selected = True
                     livSonglist.EnsureVisible(myMediaPlayer.CurrentTrackNo - 1)
                 Else

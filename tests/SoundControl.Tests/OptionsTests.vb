@@ -220,6 +220,12 @@ Public Class OptionsTests
                    Assert.Equal({"1;T1;;01:00;;", "2;T3;;01:00;;"}, Rows(frm.livMediaList2))
                    Assert.True(frm.livMediaList2.Items(1).Selected)
                    Assert.Equal(2, Ui.Player.CurrentTrackNo)
+
+                   ' The row follows a track chosen by the remote, and Delete removes that one.
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cSkipPrevious)
+                   Assert.True(frm.livMediaList2.Items(0).Selected)
+                   frm.btnDeleteFile.PerformClick()
+                   Assert.Equal({"1;T3;;01:00;;"}, Rows(frm.livMediaList2))
                End Sub)
     End Sub
 

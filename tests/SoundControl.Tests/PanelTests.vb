@@ -70,6 +70,15 @@ Public Class PanelTests
                    frmList.livSonglist.Items(2).Selected = True
                    Assert.Equal(3, Ui.Player.CurrentTrackNo)
 
+                   ' A direct jump past the 99 listed rows leaves no row selected.
+                   Ui.AddPlaylist("Long", Enumerable.Repeat(Ui.Wav("Long", 60), 100).ToArray())
+                   Ui.Player.CurrentPlaylistIndex = 1
+                   Ui.Pump(100)
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cStart, , 100)
+                   Assert.Equal(99, frmList.livSonglist.Items.Count)
+                   Assert.Empty(frmList.livSonglist.SelectedItems)
+                   Ui.Player.Command(clsMediaPlayer.PlayerCommands.cStop)
+
                    frmList.SetBounds(40, 50, 400, 300)
                    frmList.Close()
                    Ui.OpenOptions()
