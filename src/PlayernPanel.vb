@@ -18,7 +18,7 @@ Public Class PlayernPanel
         ' The player has loaded the saved playlist and track; they are shown as its events show them.
         myMediaPlayer = New clsMediaPlayer
         myMediaPlayer_PlayerSettingsChanged(myMediaPlayer, New clsPlayerSettingsEventArgs)
-        myMediaPlayer_PlayerPlayStateChanged(CType(myMediaPlayer.CoreMediaPlayer, WMPLib.IWMPPlayer4).playState)
+        myMediaPlayer_PlayerPlayStateChanged(myMediaPlayer.CoreMediaPlayer.playState)
 
         OpenComPort(My.Settings.ApplicationComPort)
     End Sub

@@ -181,18 +181,18 @@ Public Class clsMediaPlayer
         Try
             MediaPlayer = New WindowsMediaPlayer
             Mediaplayer2 = New WindowsMediaPlayer
-            CType(MediaPlayer, IWMPPlayer4).settings.autoStart = False
-            CType(MediaPlayer, IWMPPlayer4).uiMode = "None"
-            CType(Mediaplayer2, IWMPPlayer4).settings.autoStart = False
-            CType(Mediaplayer2, IWMPPlayer4).uiMode = "None"
+            MediaPlayer.settings.autoStart = False
+            MediaPlayer.uiMode = "None"
+            Mediaplayer2.settings.autoStart = False
+            Mediaplayer2.uiMode = "None"
 
             My.Settings.UserCurrentVolume = My.Settings.UserDefaultVolume
             My.Settings.UserFadePeakStartVolume = My.Settings.UserDefaultVolume
 
-            CType(MediaPlayer, IWMPPlayer4).settings.volume = My.Settings.UserDefaultVolume
-            CType(Mediaplayer2, IWMPPlayer4).settings.volume = My.Settings.UserDefaultVolume
+            MediaPlayer.settings.volume = My.Settings.UserDefaultVolume
+            Mediaplayer2.settings.volume = My.Settings.UserDefaultVolume
 
-            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(CInt(My.Settings.UserDefaultVolume))
+            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(My.Settings.UserDefaultVolume)
 
             ' The autoplay poll and the PlayPrevious window both last 3 s.
             m_timAutoplayNextTimer.Interval = 3000
@@ -206,7 +206,7 @@ Public Class clsMediaPlayer
 
     Public Function GetPlaylistPath(ByVal pPlaylistName As String) As String
         Dim iMediaList As WMPLib.IWMPPlaylist
-        iMediaList = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).mediaCollection.getByAttribute("MediaType", "Playlist")
+        iMediaList = CurrentMediaPlayer.mediaCollection.getByAttribute("MediaType", "Playlist")
 
         Dim strPath As String = ""
 
@@ -234,7 +234,7 @@ Public Class clsMediaPlayer
             m_bolIsInPeakMode = False
             m_timFadeTimer.Stop()
 
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                 StopTrack()
                 m_bolIsPlaying = True
             End If
@@ -265,7 +265,7 @@ Public Class clsMediaPlayer
             m_bolIsInPeakMode = False
             m_timFadeTimer.Stop()
 
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying And m_bolPreviousTrack = False Then
+            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying And m_bolPreviousTrack = False Then
                 StopTrack()
                 m_bolIsPlaying = True
                 StartTrack()
@@ -297,7 +297,7 @@ Public Class clsMediaPlayer
             m_bolIsInPeakMode = False
             m_timFadeTimer.Stop()
 
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                 StopTrack()
                 m_bolIsPlaying = True
             End If
@@ -332,7 +332,7 @@ Public Class clsMediaPlayer
             m_bolIsInPeakMode = False
             m_timFadeTimer.Stop()
 
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                 StopTrack()
                 m_bolIsPlaying = True
             End If
@@ -371,7 +371,7 @@ Public Class clsMediaPlayer
 
             m_timFadeTimer.Stop()
 
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                 StopTrack()
                 m_bolIsPlaying = True
             End If
@@ -398,11 +398,11 @@ Public Class clsMediaPlayer
     Private Sub SetCurrentMedia(ByVal pMedia As WMPLib.IWMPMedia)
         Dim pFileSec = pMedia.duration
         Dim pTime As String = pMedia.durationString
-        CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia = pMedia
+        CurrentMediaPlayer.currentMedia = pMedia
 
-        If IsNothing(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia) = False AndAlso CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia.getItemInfo("UserCustom1").Length > 0 Then
+        If IsNothing(CurrentMediaPlayer.currentMedia) = False AndAlso CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom1").Length > 0 Then
             m_bolCurrentTrackHasVolume = True
-            Dim intVolume As Integer = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia.getItemInfo("UserCustom1"))
+            Dim intVolume As Integer = CInt(CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom1"))
             VolumeSet(intVolume, False)
         Else
             m_bolCurrentTrackHasVolume = False
@@ -424,11 +424,11 @@ Public Class clsMediaPlayer
             Return False
         End If
 
-        CType(pMediaPlayer, WMPLib.IWMPPlayer4).currentMedia = pMedia
+        pMediaPlayer.currentMedia = pMedia
 
-        If IsNothing(CType(pMediaPlayer, WMPLib.IWMPPlayer4).currentMedia) = False AndAlso CType(pMediaPlayer, WMPLib.IWMPPlayer4).currentMedia.getItemInfo("UserCustom1").Length > 0 Then
+        If IsNothing(pMediaPlayer.currentMedia) = False AndAlso pMediaPlayer.currentMedia.getItemInfo("UserCustom1").Length > 0 Then
             m_bolCrossFadeTrackHasVolume = True
-            Dim intVolume As Integer = CInt(CType(pMediaPlayer, WMPLib.IWMPPlayer4).currentMedia.getItemInfo("UserCustom1"))
+            Dim intVolume As Integer = CInt(pMediaPlayer.currentMedia.getItemInfo("UserCustom1"))
             My.Settings.UserFadePeakStartVolume = intVolume
         Else
             m_bolCrossFadeTrackHasVolume = False
@@ -443,7 +443,7 @@ Public Class clsMediaPlayer
     ''' </summary>
     Public Sub StartTrack()
         Try
-            CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.play()
+            CurrentMediaPlayer.controls.play()
             m_timAutoplayNextTimer.Start()
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -452,7 +452,7 @@ Public Class clsMediaPlayer
 
     Public Sub PauseTrack()
         Try
-            CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.pause()
+            CurrentMediaPlayer.controls.pause()
 
             ' A fade or peak was interrupted, so the volume is put back to its level before the
             ' ramp. Otherwise the next track would start at the faded level.
@@ -470,7 +470,7 @@ Public Class clsMediaPlayer
 
     Public Sub StopTrack()
         Try
-            CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.stop()
+            CurrentMediaPlayer.controls.stop()
             ' A stop ends the "was playing" carry-over (e.g. Skip previous's), so a skip only selects.
             m_bolIsPlaying = False
 
@@ -488,21 +488,21 @@ Public Class clsMediaPlayer
 
     Public Sub VolumeIncrease(ByVal pStep As Integer?, Optional ByVal pChangePreference As Boolean = True)
         Try
-            If Not pStep.HasValue Then pStep = CInt(My.Settings.ApplicationVolumeStep)
+            If Not pStep.HasValue Then pStep = My.Settings.ApplicationVolumeStep
 
             ' Clamps at 100. Example: volume 95 with step 10 gives 100.
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume <= ((100) - pStep) Then
-                CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume + pStep
+            If CurrentMediaPlayer.settings.volume <= (100 - pStep) Then
+                CurrentMediaPlayer.settings.volume = CurrentMediaPlayer.settings.volume + pStep
             Else
-                CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = 100
+                CurrentMediaPlayer.settings.volume = 100
             End If
 
-            My.Settings.UserCurrentVolume = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume)
+            My.Settings.UserCurrentVolume = CurrentMediaPlayer.settings.volume
 
             ' Ramps pass pChangePreference False. The stored default also stays unchanged while
             ' the track has its own volume or a peak is active.
             If pChangePreference = True And m_bolCurrentTrackHasVolume = False And m_bolIsInPeakMode = False Then
-                My.Settings.UserDefaultVolume = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume)
+                My.Settings.UserDefaultVolume = CurrentMediaPlayer.settings.volume
             End If
 
             LaunchSettingEvent()
@@ -513,19 +513,19 @@ Public Class clsMediaPlayer
 
     Public Sub VolumeDecrease(ByVal pStep As Integer?, Optional ByVal pChangePreference As Boolean = True)
         Try
-            If Not pStep.HasValue Then pStep = CInt(My.Settings.ApplicationVolumeStep)
+            If Not pStep.HasValue Then pStep = My.Settings.ApplicationVolumeStep
 
             ' Clamps at 0. Example: volume 3 with step 5 gives 0.
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume >= pStep Then
-                CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume - pStep
+            If CurrentMediaPlayer.settings.volume >= pStep Then
+                CurrentMediaPlayer.settings.volume = CurrentMediaPlayer.settings.volume - pStep
             Else
-                CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = 0
+                CurrentMediaPlayer.settings.volume = 0
             End If
 
-            My.Settings.UserCurrentVolume = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume)
+            My.Settings.UserCurrentVolume = CurrentMediaPlayer.settings.volume
 
             If pChangePreference = True And m_bolCurrentTrackHasVolume = False And m_bolIsInPeakMode = False Then
-                My.Settings.UserDefaultVolume = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume)
+                My.Settings.UserDefaultVolume = CurrentMediaPlayer.settings.volume
             End If
 
             LaunchSettingEvent()
@@ -536,13 +536,13 @@ Public Class clsMediaPlayer
 
     Public Sub VolumeSet(ByVal pValue As Integer, Optional ByVal pChangePreference As Boolean = True)
         Try
-            CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = pValue
+            CurrentMediaPlayer.settings.volume = pValue
 
-            My.Settings.UserCurrentVolume = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume)
+            My.Settings.UserCurrentVolume = CurrentMediaPlayer.settings.volume
 
             ' Unlike the step methods, this does not check peak mode.
             If pChangePreference = True And m_bolCurrentTrackHasVolume = False Then
-                My.Settings.UserDefaultVolume = CInt(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume)
+                My.Settings.UserDefaultVolume = CurrentMediaPlayer.settings.volume
             End If
 
             LaunchSettingEvent()
@@ -558,8 +558,8 @@ Public Class clsMediaPlayer
     ''' </summary>
     Public Sub SetTrackVolume(ByVal pReset As Boolean)
         Try
-            If IsNothing(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia) = False Then
-                Dim pMedia As WMPLib.IWMPMedia3 = CType(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia, WMPLib.IWMPMedia3)
+            If IsNothing(CurrentMediaPlayer.currentMedia) = False Then
+                Dim pMedia As WMPLib.IWMPMedia3 = CType(CurrentMediaPlayer.currentMedia, WMPLib.IWMPMedia3)
 
                 If pReset = False Then
                     If pMedia.isReadOnlyItem("UserCustom1") = False Then
@@ -590,8 +590,8 @@ Public Class clsMediaPlayer
         Try
             Dim pNext As String = ""
 
-            If IsNothing(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia) = False Then
-                Dim pMedia As WMPLib.IWMPMedia3 = CType(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia, WMPLib.IWMPMedia3)
+            If IsNothing(CurrentMediaPlayer.currentMedia) = False Then
+                Dim pMedia As WMPLib.IWMPMedia3 = CType(CurrentMediaPlayer.currentMedia, WMPLib.IWMPMedia3)
 
                 If pMedia.isReadOnlyItem("UserCustom2") = False Then
                     Dim strMode As String = ""
@@ -611,11 +611,11 @@ Public Class clsMediaPlayer
 
                     If strMode.Length = 0 Then
                         pMedia.setItemInfo("UserCustom2", "1" & "|" & pKeyCode)
-                        pNext = CStr(1)
+                        pNext = "1"
                     Else
                         If strMode = "1" Then
                             pMedia.setItemInfo("UserCustom2", "0" & "|" & pKeyCode)
-                            pNext = CStr(0)
+                            pNext = "0"
                         ElseIf strMode = "0" Then
                             pMedia.setItemInfo("UserCustom2", "|" & pKeyCode)
                             pNext = ""
@@ -637,8 +637,8 @@ Public Class clsMediaPlayer
     ''' </summary>
     Public Function SetTrackKeyCode(ByVal pKeyCode As String) As Boolean
         Try
-            If IsNothing(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia) = False Then
-                Dim pMedia As WMPLib.IWMPMedia3 = CType(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia, WMPLib.IWMPMedia3)
+            If IsNothing(CurrentMediaPlayer.currentMedia) = False Then
+                Dim pMedia As WMPLib.IWMPMedia3 = CType(CurrentMediaPlayer.currentMedia, WMPLib.IWMPMedia3)
                 If pMedia.isReadOnlyItem("UserCustom2") = False Then
                     Dim strMode As String = ""
                     Dim strKeyCode As String = ""
@@ -693,7 +693,7 @@ Public Class clsMediaPlayer
 
             ' The interval is based on the current volume, so the fade lasts ApplicationFadeTime
             ' whatever level it starts from.
-            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(CInt(My.Settings.UserCurrentVolume))
+            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(My.Settings.UserCurrentVolume)
             m_timFadeTimer.Start()
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -704,7 +704,7 @@ Public Class clsMediaPlayer
         Try
             m_strTimerFunction = "+"
 
-            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(CInt(My.Settings.UserFadePeakStartVolume))
+            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(My.Settings.UserFadePeakStartVolume)
             m_timFadeTimer.Start()
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -734,14 +734,14 @@ Public Class clsMediaPlayer
             If m_strTimerFunction = "-" Then
                 VolumeDecrease(1, False)
 
-                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = 0 Then
+                If CurrentMediaPlayer.settings.volume = 0 Then
                     m_timFadeTimer.Stop()
                     RaiseEvent PlayerFadingComplete(m_strTimerFunction)
                 End If
             ElseIf m_strTimerFunction = "+" Then
                 ' For a fade in, the target is checked before stepping, so a fade that starts at
                 ' or above the target ends on the first tick without a step.
-                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume >= My.Settings.UserFadePeakStartVolume Then
+                If CurrentMediaPlayer.settings.volume >= My.Settings.UserFadePeakStartVolume Then
                     m_timFadeTimer.Stop()
                     RaiseEvent PlayerFadingComplete(m_strTimerFunction)
                 Else
@@ -751,7 +751,7 @@ Public Class clsMediaPlayer
                 ' In reverse mode (negative ApplicationPeakIncrease) the peak is a dip, so the
                 ' direction of steps is flipped.
                 If m_bolPeakReverse = False Then
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = m_intPeakVolume Then
+                    If CurrentMediaPlayer.settings.volume = m_intPeakVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
                     Else
@@ -760,7 +760,7 @@ Public Class clsMediaPlayer
                 Else
                     VolumeDecrease(1, False)
 
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume <= m_intPeakVolume Then
+                    If CurrentMediaPlayer.settings.volume <= m_intPeakVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
                     End If
@@ -772,14 +772,14 @@ Public Class clsMediaPlayer
                 If m_bolPeakReverse = False Then
                     ' Checked before stepping, so a peak that started at its own target (volume
                     ' 100) ends instead of ramping down to 0.
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume <= My.Settings.UserFadePeakStartVolume Then
+                    If CurrentMediaPlayer.settings.volume <= My.Settings.UserFadePeakStartVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
                     Else
                         VolumeDecrease(1, False)
                     End If
                 Else
-                    If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume >= My.Settings.UserFadePeakStartVolume Then
+                    If CurrentMediaPlayer.settings.volume >= My.Settings.UserFadePeakStartVolume Then
                         m_timFadeTimer.Stop()
                         RaiseEvent PlayerPeakComplete(m_strTimerFunction)
                     Else
@@ -791,10 +791,10 @@ Public Class clsMediaPlayer
                 ' each tick until it reaches its target. The incoming player's volume is set
                 ' directly, so UserCurrentVolume keeps following the outgoing player until the
                 ' handover.
-                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume > 0 Then VolumeDecrease(1, False)
-                If CType(m_StartingPlayer, WMPLib.IWMPPlayer4).settings.volume < My.Settings.UserFadePeakStartVolume Then CType(m_StartingPlayer, WMPLib.IWMPPlayer4).settings.volume += 1
+                If CurrentMediaPlayer.settings.volume > 0 Then VolumeDecrease(1, False)
+                If m_StartingPlayer.settings.volume < My.Settings.UserFadePeakStartVolume Then m_StartingPlayer.settings.volume += 1
 
-                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = 0 And CType(m_StartingPlayer, WMPLib.IWMPPlayer4).settings.volume = My.Settings.UserFadePeakStartVolume Then
+                If CurrentMediaPlayer.settings.volume = 0 And m_StartingPlayer.settings.volume = My.Settings.UserFadePeakStartVolume Then
                     m_timFadeTimer.Stop()
                     RaiseEvent PlayerCrossFadingComplete(m_strTimerFunction)
                 End If
@@ -830,7 +830,7 @@ Public Class clsMediaPlayer
                         m_bolDirectJumpOn = False
                         m_intLastTrackNo = 0
                         If m_dblCurrentPosition > 0 Then
-                            CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.currentPosition = m_dblCurrentPosition
+                            CurrentMediaPlayer.controls.currentPosition = m_dblCurrentPosition
                             StartTrack()
                         End If
                         m_dblCurrentPosition = -1
@@ -888,7 +888,7 @@ Public Class clsMediaPlayer
             m_strTimerFunction = "++"
 
             ' This call also sets m_intPeakVolume, which the "++" ticks compare against.
-            m_timFadeTimer.Interval = CalculatePeakTimerIntervall(CInt(My.Settings.UserCurrentVolume))
+            m_timFadeTimer.Interval = CalculatePeakTimerIntervall(My.Settings.UserCurrentVolume)
             m_timFadeTimer.Start()
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -903,7 +903,7 @@ Public Class clsMediaPlayer
         Try
             m_strTimerFunction = "--"
 
-            m_timFadeTimer.Interval = CalculatePeakTimerIntervall(CInt(My.Settings.UserFadePeakStartVolume))
+            m_timFadeTimer.Interval = CalculatePeakTimerIntervall(My.Settings.UserFadePeakStartVolume)
             m_timFadeTimer.Start()
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -954,7 +954,7 @@ Public Class clsMediaPlayer
                 ElseIf pFadeType = "==" Then
                     m_strTimerFunction = "--"
 
-                    m_timFadeTimer.Interval = CalculatePeakTimerIntervall(CInt(My.Settings.UserFadePeakStartVolume))
+                    m_timFadeTimer.Interval = CalculatePeakTimerIntervall(My.Settings.UserFadePeakStartVolume)
                     m_timFadeTimer.Start()
                 ElseIf pFadeType = "--" Then
                     ' The peak is over only once the "--" stage finishes. Until then, manual
@@ -992,7 +992,7 @@ Public Class clsMediaPlayer
             ' target is no higher than the outgoing start volume. Example: out 60, in 80, 5 s
             ' fade: the interval is about 83 ms, the outgoing side ends after 5 s and the incoming
             ' side after about 6.7 s.
-            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(CInt(My.Settings.UserCurrentVolume))
+            m_timFadeTimer.Interval = CalculateFadeTimerIntervall(My.Settings.UserCurrentVolume)
 
             If m_intActivePlayer = 1 Then
                 m_StoppingPlayer = MediaPlayer
@@ -1004,11 +1004,11 @@ Public Class clsMediaPlayer
 
             ' The idle player is muted before the next media is loaded, so it starts silent and is
             ' ramped up by the "x" ticks.
-            CType(m_StartingPlayer, IWMPPlayer4).settings.volume = 0
+            m_StartingPlayer.settings.volume = 0
             If SetCrossFadeMedia(m_StartingPlayer) Then
                 My.Settings.UserRCLocked = True
                 m_bolIsInCrossFadeMode = True
-                CType(m_StartingPlayer, IWMPPlayer4).controls.play()
+                m_StartingPlayer.controls.play()
                 m_timFadeTimer.Start()
             Else
                 ' At the end of the list, or past track 99, this falls back to a plain fade-out.
@@ -1028,7 +1028,7 @@ Public Class clsMediaPlayer
     ''' </summary>
     Private Sub clsMediaPlayer_PlayerCrossFadingComplete(ByVal pFadeType As String) Handles Me.PlayerCrossFadingComplete
         Try
-            CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.stop()
+            CurrentMediaPlayer.controls.stop()
 
             If m_intActivePlayer = 1 Then
                 m_intActivePlayer = 2
@@ -1059,7 +1059,7 @@ Public Class clsMediaPlayer
 
             ' The outgoing player's stop was reported while it was still current, so the state
             ' after the swap is reported by hand.
-            RaiseEvent PlayerPlayStateChanged(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState)
+            RaiseEvent PlayerPlayStateChanged(CurrentMediaPlayer.playState)
         Catch err As Exception
             MessageBox.Show(err.Message, "Sound Control", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
@@ -1067,7 +1067,7 @@ Public Class clsMediaPlayer
 #End Region
 
     Private Sub MediaPlayer_CurrentPlaylistChange1(ByVal change As WMPLib.WMPPlaylistChangeEventType) Handles MediaPlayer.CurrentPlaylistChange, Mediaplayer2.CurrentPlaylistChange
-        RaiseEvent PlayerCurrentPlaylistChanged(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentPlaylist)
+        RaiseEvent PlayerCurrentPlaylistChanged(CurrentMediaPlayer.currentPlaylist)
     End Sub
 
     ''' <summary>
@@ -1075,7 +1075,7 @@ Public Class clsMediaPlayer
     ''' event.
     ''' </summary>
     Private Sub MediaPlayer_PlayStateChange1(ByVal NewState As Integer) Handles MediaPlayer.PlayStateChange, Mediaplayer2.PlayStateChange
-        RaiseEvent PlayerPlayStateChanged(CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState)
+        RaiseEvent PlayerPlayStateChanged(CurrentMediaPlayer.playState)
     End Sub
 
     Private Sub LaunchSettingEvent()
@@ -1092,7 +1092,7 @@ Public Class clsMediaPlayer
     ''' </summary>
     Private Sub LoadCurrentPlaylistandTrack()
         Try
-            Dim iAllPlaylists As WMPLib.IWMPPlaylistArray = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playlistCollection.getAll
+            Dim iAllPlaylists As WMPLib.IWMPPlaylistArray = CurrentMediaPlayer.playlistCollection.getAll
 
             If iAllPlaylists.count > 0 Then
                 Try
@@ -1124,7 +1124,7 @@ Public Class clsMediaPlayer
                 End If
             Else
                 My.Settings.UserCurrentPlaylistIndex = -1
-                m_CurrentPlaylist = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentPlaylist
+                m_CurrentPlaylist = CurrentMediaPlayer.currentPlaylist
                 My.Settings.UserCurrentTrack = 0
                 m_intCurrentMediaIndex = -1
                 My.Settings.UserMaxTrack = 0
@@ -1158,8 +1158,8 @@ Public Class clsMediaPlayer
                     If m_bolDirectJumpOn = False Then
                         m_intLastTrackNo = My.Settings.UserCurrentTrack
 
-                        If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
-                            m_dblCurrentPosition = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.currentPosition
+                        If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            m_dblCurrentPosition = CurrentMediaPlayer.controls.currentPosition
                         Else
                             m_dblCurrentPosition = -1
                         End If
@@ -1173,13 +1173,13 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cStart_Stop
                             ' A second press with the same number while that track plays ends the
                             ' jump and returns to the earlier track.
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying And m_bolDirectJumpOn = True And CurrentTrackNo = CInt(pTrackNo) Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying And m_bolDirectJumpOn = True And CurrentTrackNo = CInt(pTrackNo) Then
                                 StopTrack()
                                 CurrentTrackNo = m_intLastTrackNo
                                 m_bolDirectJumpOn = False
                                 m_intLastTrackNo = 0
                                 If m_dblCurrentPosition > 0 Then
-                                    CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.currentPosition = m_dblCurrentPosition
+                                    CurrentMediaPlayer.controls.currentPosition = m_dblCurrentPosition
                                     StartTrack()
                                 End If
                                 m_dblCurrentPosition = -1
@@ -1193,7 +1193,7 @@ Public Class clsMediaPlayer
 
                             ' A second press with the same number fades out. The return to the
                             ' earlier track happens in the fade-complete handler.
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying And m_bolDirectJumpOn = True And CurrentTrackNo = CInt(pTrackNo) Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying And m_bolDirectJumpOn = True And CurrentTrackNo = CInt(pTrackNo) Then
                                 PlayerVolumeFadeOut()
                             Else
                                 CurrentTrackNo = CInt(pTrackNo)
@@ -1208,7 +1208,7 @@ Public Class clsMediaPlayer
 
                     Select Case pCommand
                         Case PlayerCommands.cStart
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState <> WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                                 StartTrack()
                             Else
 
@@ -1216,7 +1216,7 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cStop
                             StopTrack()
                         Case PlayerCommands.cPause
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 PauseTrack()
                             Else
 
@@ -1233,18 +1233,18 @@ Public Class clsMediaPlayer
                             ' Manual volume steps are accepted only when no ramp is running, or
                             ' during the peak hold, so they do not fight a running fade.
                             If m_timFadeTimer.Enabled = False Or (m_timFadeTimer.Enabled = True And m_strTimerFunction = "==") Then
-                                VolumeIncrease(CInt(My.Settings.ApplicationVolumeStep))
+                                VolumeIncrease(My.Settings.ApplicationVolumeStep)
                             Else
 
                             End If
                         Case PlayerCommands.cVolumeDown
                             If m_timFadeTimer.Enabled = False Or (m_timFadeTimer.Enabled = True And m_strTimerFunction = "==") Then
-                                VolumeDecrease(CInt(My.Settings.ApplicationVolumeStep))
+                                VolumeDecrease(My.Settings.ApplicationVolumeStep)
                             Else
 
                             End If
                         Case PlayerCommands.cFadeIn
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 m_RemoteCommand = pCommand
                                 m_bolIsInPeakMode = False
                                 PlayerVolumeFadeIn()
@@ -1252,7 +1252,7 @@ Public Class clsMediaPlayer
 
                             End If
                         Case PlayerCommands.cFadeOut
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 m_RemoteCommand = pCommand
                                 m_bolIsInPeakMode = False
                                 PlayerVolumeFadeOut()
@@ -1260,13 +1260,13 @@ Public Class clsMediaPlayer
 
                             End If
                         Case PlayerCommands.cStart_Stop
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState <> WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                                 StartTrack()
                             Else
                                 StopTrack()
                             End If
                         Case PlayerCommands.cStart_Pause
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState <> WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                                 StartTrack()
                             Else
                                 PauseTrack()
@@ -1274,7 +1274,7 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cStart_FadeoutNext
                             m_RemoteCommand = pCommand
 
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState <> WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                                 StartTrack()
                             Else
                                 m_bolIsInPeakMode = False
@@ -1283,7 +1283,7 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cFadeoutPrevious
                             m_RemoteCommand = pCommand
 
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 m_bolIsInPeakMode = False
                                 PlayerVolumeFadeOut()
                             Else
@@ -1292,7 +1292,7 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cFadeoutNext
                             m_RemoteCommand = pCommand
 
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 m_bolIsInPeakMode = False
                                 PlayerVolumeFadeOut()
                             Else
@@ -1302,7 +1302,7 @@ Public Class clsMediaPlayer
                             My.Settings.UserRCLocked = Not My.Settings.UserRCLocked
                             LaunchSettingEvent()
                         Case PlayerCommands.cPeak
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 If My.Settings.ApplicationPeakIncrease < 0 Then
                                     m_bolPeakReverse = True
                                 Else
@@ -1318,7 +1318,7 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cStart_FadeoutNextPlay
                             m_RemoteCommand = pCommand
 
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState <> WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                                 StartTrack()
                             Else
                                 m_bolIsInPeakMode = False
@@ -1327,7 +1327,7 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cFadeoutNextPlay
                             m_RemoteCommand = pCommand
 
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 m_bolIsInPeakMode = False
                                 PlayerVolumeFadeOut()
                             Else
@@ -1335,7 +1335,7 @@ Public Class clsMediaPlayer
                                 PlayNext()
                             End If
                         Case PlayerCommands.cPeakIn_PeakOut
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 If My.Settings.ApplicationPeakIncrease < 0 Then
                                     m_bolPeakReverse = True
                                 Else
@@ -1356,7 +1356,7 @@ Public Class clsMediaPlayer
 
                             End If
                         Case PlayerCommands.cCrossFadeToNext
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 m_RemoteCommand = pCommand
                                 m_bolIsInPeakMode = False
                                 PlayerCrossFading()
@@ -1366,18 +1366,18 @@ Public Class clsMediaPlayer
                         Case PlayerCommands.cStart_FadeOut
                             m_RemoteCommand = pCommand
 
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState <> WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState <> WMPLib.WMPPlayState.wmppsPlaying Then
                                 StartTrack()
                             Else
                                 m_bolIsInPeakMode = False
                                 PlayerVolumeFadeOut()
                             End If
                         Case PlayerCommands.cFadeOut_FadeIn
-                            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Then
+                            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Then
                                 ' Toggles: if the volume is at 0 or fading out, it fades back in,
                                 ' otherwise it fades out. The fade-out completion does nothing for
                                 ' this command, so the track keeps playing silent.
-                                If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).settings.volume = 0 OrElse (m_timFadeTimer.Enabled = True And m_strTimerFunction = "-") Then
+                                If CurrentMediaPlayer.settings.volume = 0 OrElse (m_timFadeTimer.Enabled = True And m_strTimerFunction = "-") Then
                                     m_RemoteCommand = pCommand
                                     m_bolIsInPeakMode = False
                                     PlayerVolumeFadeIn()
@@ -1405,13 +1405,13 @@ Public Class clsMediaPlayer
         Try
             ' During a crossfade the completion handler moves the track forward itself, so polling
             ' must not.
-            If CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsPlaying Or m_bolIsInCrossFadeMode = True Then
+            If CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsPlaying Or m_bolIsInCrossFadeMode = True Then
                 Exit Sub
-            ElseIf CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsStopped And m_bolDirectJumpOn = False Then
+            ElseIf CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsStopped And m_bolDirectJumpOn = False Then
                 Dim strMode As String = ""
                 Dim pKeyCode As String = ""
 
-                Dim pTemp As String = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia.getItemInfo("UserCustom2")
+                Dim pTemp As String = CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom2")
 
                 If pTemp.Length > 0 Then
                     If InStr(pTemp, "|") = 0 Then
@@ -1439,12 +1439,12 @@ Public Class clsMediaPlayer
                 End If
 
                 PlayNext()
-            ElseIf CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).playState = WMPLib.WMPPlayState.wmppsStopped And m_bolDirectJumpOn = True Then
+            ElseIf CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsStopped And m_bolDirectJumpOn = True Then
                 CurrentTrackNo = m_intLastTrackNo
                 m_bolDirectJumpOn = False
                 m_intLastTrackNo = 0
                 If m_dblCurrentPosition > 0 Then
-                    CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).controls.currentPosition = m_dblCurrentPosition
+                    CurrentMediaPlayer.controls.currentPosition = m_dblCurrentPosition
                     StartTrack()
                 End If
                 m_dblCurrentPosition = -1
@@ -1478,7 +1478,7 @@ Public Class clsMediaPlayer
             Dim strMode As String = ""
             Dim pKeyCode As String = ""
 
-            Dim pTemp As String = CType(CurrentMediaPlayer, WMPLib.IWMPPlayer4).currentMedia.getItemInfo("UserCustom2")
+            Dim pTemp As String = CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom2")
 
             If pTemp.Length > 0 Then
                 If InStr(pTemp, "|") = 0 Then

@@ -142,8 +142,8 @@ Partial Public Class frmSettings
 
                 ' Playlists are stored under PlaylistPrefix plus the typed name. The existence
                 ' check and the reload use the same prefixed name.
-                lNewPlaylist = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.newPlaylist(My.Settings.PlaylistPrefix & lPlaylistName)
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = lNewPlaylist
+                lNewPlaylist = myMediaPlayer.CoreMediaPlayer.playlistCollection.newPlaylist(My.Settings.PlaylistPrefix & lPlaylistName)
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist = lNewPlaylist
                 ' Must be set before ShowDialog, because FileOk runs inside it and reads this flag
                 ' to append instead of inserting after the selected row.
                 bolIsNewPlaylist = True
@@ -166,7 +166,7 @@ Partial Public Class frmSettings
     ''' </summary>
     Private Function PlaylistNameExists(ByRef pNewPlaylistName As String) As Boolean
         Try
-            Dim lExistingPlaylists As IWMPPlaylistArray = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.getByName(My.Settings.PlaylistPrefix & pNewPlaylistName)
+            Dim lExistingPlaylists As IWMPPlaylistArray = myMediaPlayer.CoreMediaPlayer.playlistCollection.getByName(My.Settings.PlaylistPrefix & pNewPlaylistName)
             If lExistingPlaylists.count > 0 Then
                 Return True
             Else
@@ -191,7 +191,7 @@ Partial Public Class frmSettings
 
             For i = 1 To 99
                 lNextPlaylistName = "Playlist " & i
-                Dim lExistingPlaylists As IWMPPlaylistArray = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.getByName(My.Settings.PlaylistPrefix & lNextPlaylistName)
+                Dim lExistingPlaylists As IWMPPlaylistArray = myMediaPlayer.CoreMediaPlayer.playlistCollection.getByName(My.Settings.PlaylistPrefix & lNextPlaylistName)
 
                 If lExistingPlaylists.count = 0 Then
                     Exit For
@@ -214,7 +214,7 @@ Partial Public Class frmSettings
 
                     lFilepath = myMediaPlayer.GetPlaylistPath(livPlaylists.SelectedItems(0).SubItems(1).Text)
 
-                    CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.remove(m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex))
+                    myMediaPlayer.CoreMediaPlayer.playlistCollection.remove(m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex))
                     If lFilepath.Length > 0 Then
                         Try
                             My.Computer.FileSystem.DeleteFile(lFilepath)
@@ -248,7 +248,7 @@ Partial Public Class frmSettings
         Try
             importdiag.InitialDirectory = My.Settings.ImportPath
             ' Makes the shown playlist current so FileOk adds the chosen files to it.
-            CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
+            myMediaPlayer.CoreMediaPlayer.currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
             importdiag.ShowDialog()
 
             LoadPlaylists("")
@@ -272,20 +272,20 @@ Partial Public Class frmSettings
                 My.Settings.ImportPath = Mid(lFilename, 1, InStrRev(lFilename, IO.Path.DirectorySeparatorChar))
 
 
-                lMedia = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).newMedia("file:///" & lFilename)
+                lMedia = myMediaPlayer.CoreMediaPlayer.newMedia("file:///" & lFilename)
 
                 If bolIsNewPlaylist = True Then
                     'Append to the end of the playlist in case of a new playlist:
-                    CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.appendItem(lMedia)
+                    myMediaPlayer.CoreMediaPlayer.currentPlaylist.appendItem(lMedia)
                     ' Resetting to 0 makes the reload select the first row.
                     myMediaPlayer.CurrentTrackNo = 0
                 ElseIf livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices.Count > 0 Then
                     ' Inserts right after the selected row, in the chosen order. Selected index 2
                     ' (track 3) inserts at index 3, the next file at index 4.
-                    CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.insertItem(livMediaList2.SelectedIndices(0) + 1 + lInserted, lMedia)
+                    myMediaPlayer.CoreMediaPlayer.currentPlaylist.insertItem(livMediaList2.SelectedIndices(0) + 1 + lInserted, lMedia)
                     lInserted += 1
                 Else
-                    CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.appendItem(lMedia)
+                    myMediaPlayer.CoreMediaPlayer.currentPlaylist.appendItem(lMedia)
                     myMediaPlayer.CurrentTrackNo = 0
                 End If
 
@@ -310,9 +310,9 @@ Partial Public Class frmSettings
                 Dim lDeleteIndex As Integer = myMediaPlayer.CurrentTrackNo - 1
 
                 myMediaPlayer.StopTrack()
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
 
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.removeItem(CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.Item(lDeleteIndex))
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist.removeItem(myMediaPlayer.CoreMediaPlayer.currentPlaylist.Item(lDeleteIndex))
                 ' The count is from before the reload. The previous track becomes current:
                 ' deleting track 4 makes track 3 current, and deleting track 1 keeps track 1.
                 ' Deleting the only track sets 0.
@@ -336,8 +336,8 @@ Partial Public Class frmSettings
             ' track number 4 follows it.
             If livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices(0) > 0 Then
                 myMediaPlayer.StopTrack()
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.moveItem(myMediaPlayer.CurrentTrackNo - 1, myMediaPlayer.CurrentTrackNo - 2)
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist.moveItem(myMediaPlayer.CurrentTrackNo - 1, myMediaPlayer.CurrentTrackNo - 2)
                 myMediaPlayer.CurrentTrackNo -= 1
                 LoadPlaylists("")
             End If
@@ -352,8 +352,8 @@ Partial Public Class frmSettings
             ' to 2 and track number 3 follows it.
             If livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices(0) < livMediaList2.Items.Count - 1 Then
                 myMediaPlayer.StopTrack()
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist.moveItem(myMediaPlayer.CurrentTrackNo - 1, myMediaPlayer.CurrentTrackNo)
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist.moveItem(myMediaPlayer.CurrentTrackNo - 1, myMediaPlayer.CurrentTrackNo)
                 myMediaPlayer.CurrentTrackNo += 1
                 LoadPlaylists("")
             End If

@@ -186,7 +186,7 @@ Partial Public Class frmSettings
                 'Now create new playlist and copy tracks of selected one
                 Try
                     ' The stored playlist name carries PlaylistPrefix; the user never types it.
-                    pPlaylist = CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).playlistCollection.newPlaylist(My.Settings.PlaylistPrefix & strPlaylistName)
+                    pPlaylist = myMediaPlayer.CoreMediaPlayer.playlistCollection.newPlaylist(My.Settings.PlaylistPrefix & strPlaylistName)
                 Catch ex As Exception
                     ' Passed on to the outer Catch, which shows it.
                     Throw
@@ -201,7 +201,7 @@ Partial Public Class frmSettings
                 Next
 
                 ' The copy becomes the player's current playlist.
-                CType(myMediaPlayer.CoreMediaPlayer, IWMPPlayer4).currentPlaylist = pPlaylist
+                myMediaPlayer.CoreMediaPlayer.currentPlaylist = pPlaylist
 
                 LoadPlaylists(My.Settings.PlaylistPrefix & strPlaylistName)
             End If

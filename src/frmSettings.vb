@@ -158,7 +158,7 @@ Partial Public Class frmSettings
             Me.Cursor = Cursors.WaitCursor
 
             ' Get the playlist collection
-            m_CurrentPlaylistCollection = DirectCast(myMediaPlayer.CoreMediaPlayer, WMPLib.IWMPPlayer4).playlistCollection.getAll
+            m_CurrentPlaylistCollection = myMediaPlayer.CoreMediaPlayer.playlistCollection.getAll
 
             ' Check if a new playlist was added
             If pNewPlaylistName.Length > 0 Then

@@ -227,7 +227,7 @@ Public Class PlayerTests
                    My.Settings.ApplicationFadeTime = 1
                    Cmd("SkipNext")
                    Cmd("Start")
-                   Dim wmpFirst As WMPLib.IWMPPlayer4 = Ui.Wmp
+                   Dim wmpFirst As WMPLib.WindowsMediaPlayer = Ui.Wmp
                    Cmd("CrossFadeToNext")
                    Assert.True(My.Settings.UserRCLocked)
                    Cmd("Stop")
@@ -502,7 +502,7 @@ Public Class PlayerTests
                    Cmd("VolumeDown")
                    Assert.Equal(50, Vol())
                    Cmd("Start")
-                   Dim wmpFirst As WMPLib.IWMPPlayer4 = Ui.Wmp
+                   Dim wmpFirst As WMPLib.WindowsMediaPlayer = Ui.Wmp
                    Cmd("CrossFadeToNext")
                    Assert.True(Ui.WaitFor(Function() Not My.Settings.UserRCLocked, 20000))
                    Assert.Equal(60, Vol())

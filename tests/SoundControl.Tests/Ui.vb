@@ -114,9 +114,9 @@ Friend Module Ui
     ''' <summary>
     ''' The player instance now in use.
     ''' </summary>
-    Friend ReadOnly Property Wmp As WMPLib.IWMPPlayer4
+    Friend ReadOnly Property Wmp As WMPLib.WindowsMediaPlayer
         Get
-            Return CType(Player.CoreMediaPlayer, WMPLib.IWMPPlayer4)
+            Return Player.CoreMediaPlayer
         End Get
     End Property
 
