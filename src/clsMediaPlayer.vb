@@ -212,8 +212,7 @@ Public Class clsMediaPlayer
 
         Try
             For i As Integer = 0 To iMediaList.count - 1
-                Dim pName As String = iMediaList.Item(i).name
-                If pName = pPlaylistName Then
+                If iMediaList.Item(i).name = pPlaylistName Then
                     strPath = iMediaList.Item(i).sourceURL
                     Exit For
                 End If
@@ -376,9 +375,7 @@ Public Class clsMediaPlayer
                 m_bolIsPlaying = True
             End If
 
-            Dim intCount As Integer = m_CurrentPlaylist.count
-
-            If intCount >= pTrackNo Then
+            If m_CurrentPlaylist.count >= pTrackNo Then
                 SetCurrentMedia(m_CurrentPlaylist.Item(pTrackNo - 1))
                 m_intCurrentMediaIndex = pTrackNo - 1
                 My.Settings.UserCurrentTrack = pTrackNo
@@ -396,8 +393,6 @@ Public Class clsMediaPlayer
     ''' preference. Without it, the default volume is used.
     ''' </summary>
     Private Sub SetCurrentMedia(ByVal pMedia As WMPLib.IWMPMedia)
-        Dim pFileSec = pMedia.duration
-        Dim pTime As String = pMedia.durationString
         CurrentMediaPlayer.currentMedia = pMedia
 
         If IsNothing(CurrentMediaPlayer.currentMedia) = False AndAlso CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom1").Length > 0 Then
@@ -641,7 +636,6 @@ Public Class clsMediaPlayer
                 Dim pMedia As WMPLib.IWMPMedia3 = CType(CurrentMediaPlayer.currentMedia, WMPLib.IWMPMedia3)
                 If pMedia.isReadOnlyItem("UserCustom2") = False Then
                     Dim strMode As String = ""
-                    Dim strKeyCode As String = ""
 
                     Dim pTemp As String = pMedia.getItemInfo("UserCustom2")
 
@@ -651,7 +645,6 @@ Public Class clsMediaPlayer
                         Else
                             Dim strArray() As String = Split(pTemp, "|")
                             strMode = strArray(0)
-                            strKeyCode = strArray(1)
                         End If
                     End If
 
@@ -718,8 +711,7 @@ Public Class clsMediaPlayer
     ''' </summary>
     Private Function CalculateFadeTimerIntervall(ByVal pCalculateVolume As Integer) As Integer
         Try
-            Dim iTickInterval As Integer = CInt((CDbl(My.Settings.ApplicationFadeTime) * 1000) / pCalculateVolume)
-            Return iTickInterval
+            Return CInt((CDbl(My.Settings.ApplicationFadeTime) * 1000) / pCalculateVolume)
         Catch err As Exception
             Return 100
         End Try
@@ -1409,7 +1401,6 @@ Public Class clsMediaPlayer
                 Exit Sub
             ElseIf CurrentMediaPlayer.playState = WMPLib.WMPPlayState.wmppsStopped And m_bolDirectJumpOn = False Then
                 Dim strMode As String = ""
-                Dim pKeyCode As String = ""
 
                 Dim pTemp As String = CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom2")
 
@@ -1419,7 +1410,6 @@ Public Class clsMediaPlayer
                     Else
                         Dim strArray() As String = Split(pTemp, "|")
                         strMode = strArray(0)
-                        pKeyCode = strArray(1)
                     End If
                 End If
 
@@ -1476,7 +1466,6 @@ Public Class clsMediaPlayer
     Private Function PlayNextSongAuto() As Boolean
         Try
             Dim strMode As String = ""
-            Dim pKeyCode As String = ""
 
             Dim pTemp As String = CurrentMediaPlayer.currentMedia.getItemInfo("UserCustom2")
 
@@ -1486,7 +1475,6 @@ Public Class clsMediaPlayer
                 Else
                     Dim strArray() As String = Split(pTemp, "|")
                     strMode = strArray(0)
-                    pKeyCode = strArray(1)
                 End If
             End If
 

@@ -247,8 +247,7 @@ Partial Public Class frmSettings
             ' Playlistprefix setting
 
             If My.Settings.PlaylistPrefix.Length > 0 Then
-                Dim PlaylistPrefixSetting As String = My.Settings.PlaylistPrefix
-                txtPlaylistPrefix.Text = PlaylistPrefixSetting
+                txtPlaylistPrefix.Text = My.Settings.PlaylistPrefix
 
             Else
                 txtPlaylistPrefix.Text = ""

@@ -196,8 +196,7 @@ Partial Public Class frmSettings
                 ' Copies the entries of the playlist currently shown, in order, into the new
                 ' playlist.
                 For intIndex = 0 To (m_CurrentPlaylist.count() - 1)
-                    Dim pMediaCopy As IWMPMedia = m_CurrentPlaylist(intIndex)
-                    pPlaylist.appendItem(pMediaCopy)
+                    pPlaylist.appendItem(m_CurrentPlaylist(intIndex))
                 Next
 
                 ' The copy becomes the player's current playlist.
