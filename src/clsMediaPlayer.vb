@@ -51,7 +51,7 @@ Public Class clsMediaPlayer
     ''' commands use.
     ''' </summary>
     Private WithEvents MediaPlayer As WMPLib.WindowsMediaPlayer
-    Private WithEvents Mediaplayer2 As WMPLib.WindowsMediaPlayer
+    Private WithEvents MediaPlayer2 As WMPLib.WindowsMediaPlayer
     Private m_intActivePlayer As Integer = 1
 
     Private m_StoppingPlayer As WindowsMediaPlayer
@@ -117,7 +117,7 @@ Public Class clsMediaPlayer
             If m_intActivePlayer = 1 Then
                 Return MediaPlayer
             Else
-                Return Mediaplayer2
+                Return MediaPlayer2
             End If
         End Get
     End Property
@@ -180,17 +180,17 @@ Public Class clsMediaPlayer
     Public Sub New()
         Try
             MediaPlayer = New WindowsMediaPlayer
-            Mediaplayer2 = New WindowsMediaPlayer
+            MediaPlayer2 = New WindowsMediaPlayer
             MediaPlayer.settings.autoStart = False
             MediaPlayer.uiMode = "None"
-            Mediaplayer2.settings.autoStart = False
-            Mediaplayer2.uiMode = "None"
+            MediaPlayer2.settings.autoStart = False
+            MediaPlayer2.uiMode = "None"
 
             My.Settings.UserCurrentVolume = My.Settings.UserDefaultVolume
             My.Settings.UserFadePeakStartVolume = My.Settings.UserDefaultVolume
 
             MediaPlayer.settings.volume = My.Settings.UserDefaultVolume
-            Mediaplayer2.settings.volume = My.Settings.UserDefaultVolume
+            MediaPlayer2.settings.volume = My.Settings.UserDefaultVolume
 
             m_timFadeTimer.Interval = CalculateFadeTimerIntervall(My.Settings.UserDefaultVolume)
 
@@ -988,9 +988,9 @@ Public Class clsMediaPlayer
 
             If m_intActivePlayer = 1 Then
                 m_StoppingPlayer = MediaPlayer
-                m_StartingPlayer = Mediaplayer2
+                m_StartingPlayer = MediaPlayer2
             Else
-                m_StoppingPlayer = Mediaplayer2
+                m_StoppingPlayer = MediaPlayer2
                 m_StartingPlayer = MediaPlayer
             End If
 
@@ -1058,7 +1058,7 @@ Public Class clsMediaPlayer
     End Sub
 #End Region
 
-    Private Sub MediaPlayer_CurrentPlaylistChange1(ByVal change As WMPLib.WMPPlaylistChangeEventType) Handles MediaPlayer.CurrentPlaylistChange, Mediaplayer2.CurrentPlaylistChange
+    Private Sub MediaPlayer_CurrentPlaylistChange(ByVal change As WMPLib.WMPPlaylistChangeEventType) Handles MediaPlayer.CurrentPlaylistChange, MediaPlayer2.CurrentPlaylistChange
         RaiseEvent PlayerCurrentPlaylistChanged(CurrentMediaPlayer.currentPlaylist)
     End Sub
 
@@ -1066,7 +1066,7 @@ Public Class clsMediaPlayer
     ''' Reports the state of CurrentMediaPlayer, which is not always the instance that raised the
     ''' event.
     ''' </summary>
-    Private Sub MediaPlayer_PlayStateChange1(ByVal NewState As Integer) Handles MediaPlayer.PlayStateChange, Mediaplayer2.PlayStateChange
+    Private Sub MediaPlayer_PlayStateChange(ByVal NewState As Integer) Handles MediaPlayer.PlayStateChange, MediaPlayer2.PlayStateChange
         RaiseEvent PlayerPlayStateChanged(CurrentMediaPlayer.playState)
     End Sub
 

@@ -552,10 +552,10 @@ ByVal e As System.EventArgs) Handles txtPeakIncrease.LostFocus
 
             ' The track buttons act on the current track, so its row stays selected when another
             ' window or the remote changes it; no track, or one past the listed rows, selects none.
-            If e.CurrentTrackNo >= 1 AndAlso e.CurrentTrackNo <= livMediaList2.Items.Count Then
-                livMediaList2.Items(e.CurrentTrackNo - 1).Selected = True
+            If e.CurrentTrackNo >= 1 AndAlso e.CurrentTrackNo <= livMediaList.Items.Count Then
+                livMediaList.Items(e.CurrentTrackNo - 1).Selected = True
             Else
-                livMediaList2.SelectedItems.Clear()
+                livMediaList.SelectedItems.Clear()
             End If
 
 

@@ -57,7 +57,7 @@ Partial Class frmSettings
     Friend WithEvents livPlaylists As System.Windows.Forms.ListView
     Friend WithEvents colhPlaylistNo As System.Windows.Forms.ColumnHeader
     Friend WithEvents colhPlaylistName As System.Windows.Forms.ColumnHeader
-    Friend WithEvents livMediaList2 As System.Windows.Forms.ListView
+    Friend WithEvents livMediaList As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader

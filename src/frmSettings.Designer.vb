@@ -37,7 +37,7 @@ Partial Class frmSettings
         Me.btnSwitchAutoPlay = New System.Windows.Forms.Button()
         Me.btnRemoveTrackVolume = New System.Windows.Forms.Button()
         Me.btnSetTrackVolume = New System.Windows.Forms.Button()
-        Me.livMediaList2 = New System.Windows.Forms.ListView()
+        Me.livMediaList = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader2 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.ColumnHeader4 = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
@@ -106,7 +106,7 @@ Partial Class frmSettings
         Me.txtPlaylist3 = New System.Windows.Forms.Label()
         Me.lblVolume3 = New System.Windows.Forms.Label()
         Me.lblTrack3 = New System.Windows.Forms.Label()
-        Me.blbPlaylist3 = New System.Windows.Forms.Label()
+        Me.lblPlaylist3 = New System.Windows.Forms.Label()
         Me.tabPcControl = New System.Windows.Forms.TabPage()
         Me.grvPcControl = New System.Windows.Forms.DataGridView()
         Me.colButton = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -207,7 +207,7 @@ Partial Class frmSettings
         Me.SplitContainer1.Panel2.Controls.Add(Me.btnSwitchAutoPlay)
         Me.SplitContainer1.Panel2.Controls.Add(Me.btnRemoveTrackVolume)
         Me.SplitContainer1.Panel2.Controls.Add(Me.btnSetTrackVolume)
-        Me.SplitContainer1.Panel2.Controls.Add(Me.livMediaList2)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.livMediaList)
         Me.SplitContainer1.Panel2.Controls.Add(Me.btnUp)
         Me.SplitContainer1.Panel2.Controls.Add(Me.btnAddFile)
         Me.SplitContainer1.Panel2.Controls.Add(Me.btnDeleteFile)
@@ -338,23 +338,23 @@ Partial Class frmSettings
         Me.btnSetTrackVolume.TabIndex = 7
         Me.btnSetTrackVolume.UseVisualStyleBackColor = True
         '
-        'livMediaList2
+        'livMediaList
         '
-        Me.livMediaList2.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader4, Me.ColumnHeader3, Me.ColumnHeader5, Me.ColumnHeader6})
-        Me.livMediaList2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.livMediaList2.Font = New System.Drawing.Font("Microsoft Sans Serif", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.livMediaList2.FullRowSelect = True
-        Me.livMediaList2.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
-        Me.livMediaList2.HideSelection = False
-        Me.livMediaList2.Location = New System.Drawing.Point(0, 0)
-        Me.livMediaList2.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
-        Me.livMediaList2.MultiSelect = False
-        Me.livMediaList2.Name = "livMediaList2"
-        Me.livMediaList2.Size = New System.Drawing.Size(833, 429)
-        Me.livMediaList2.TabIndex = 7
-        Me.livMediaList2.TabStop = False
-        Me.livMediaList2.UseCompatibleStateImageBehavior = False
-        Me.livMediaList2.View = System.Windows.Forms.View.Details
+        Me.livMediaList.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader4, Me.ColumnHeader3, Me.ColumnHeader5, Me.ColumnHeader6})
+        Me.livMediaList.Dock = System.Windows.Forms.DockStyle.Top
+        Me.livMediaList.Font = New System.Drawing.Font("Microsoft Sans Serif", 18.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.livMediaList.FullRowSelect = True
+        Me.livMediaList.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.livMediaList.HideSelection = False
+        Me.livMediaList.Location = New System.Drawing.Point(0, 0)
+        Me.livMediaList.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.livMediaList.MultiSelect = False
+        Me.livMediaList.Name = "livMediaList"
+        Me.livMediaList.Size = New System.Drawing.Size(833, 429)
+        Me.livMediaList.TabIndex = 7
+        Me.livMediaList.TabStop = False
+        Me.livMediaList.UseCompatibleStateImageBehavior = False
+        Me.livMediaList.View = System.Windows.Forms.View.Details
         '
         'ColumnHeader1
         '
@@ -1058,7 +1058,7 @@ Partial Class frmSettings
         Me.tabRemote2.Controls.Add(Me.txtPlaylist3)
         Me.tabRemote2.Controls.Add(Me.lblVolume3)
         Me.tabRemote2.Controls.Add(Me.lblTrack3)
-        Me.tabRemote2.Controls.Add(Me.blbPlaylist3)
+        Me.tabRemote2.Controls.Add(Me.lblPlaylist3)
         Me.tabRemote2.Location = New System.Drawing.Point(4, 47)
         Me.tabRemote2.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
         Me.tabRemote2.Name = "tabRemote2"
@@ -1163,16 +1163,16 @@ Partial Class frmSettings
         Me.lblTrack3.Text = "Track"
         Me.lblTrack3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'blbPlaylist3
+        'lblPlaylist3
         '
-        Me.blbPlaylist3.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.blbPlaylist3.Location = New System.Drawing.Point(420, 5)
-        Me.blbPlaylist3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.blbPlaylist3.Name = "blbPlaylist3"
-        Me.blbPlaylist3.Size = New System.Drawing.Size(126, 50)
-        Me.blbPlaylist3.TabIndex = 21
-        Me.blbPlaylist3.Text = "Playlist"
-        Me.blbPlaylist3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblPlaylist3.Font = New System.Drawing.Font("Microsoft Sans Serif", 20.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblPlaylist3.Location = New System.Drawing.Point(420, 5)
+        Me.lblPlaylist3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblPlaylist3.Name = "lblPlaylist3"
+        Me.lblPlaylist3.Size = New System.Drawing.Size(126, 50)
+        Me.lblPlaylist3.TabIndex = 21
+        Me.lblPlaylist3.Text = "Playlist"
+        Me.lblPlaylist3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'tabPcControl
         '

@@ -20,45 +20,45 @@ Partial Public Class frmSettings
             Dim lMediaItem As IWMPMedia
             Dim lListViewItem As ListViewItem
             Dim lIndex As Integer
-            Dim lMediaName As String
-            Dim ltrackvolume As String
-            Dim ltrackvolumevalue As String
-            Dim ltrackvolumesplit As String()
+            Dim lPlayNextAndKeyCode As String
+            Dim lPlayNextMode As String
+            Dim lKeyCode As String
+            Dim lPlayNextAndKeyCodeParts As String()
 
-            livMediaList2.Items.Clear()
+            livMediaList.Items.Clear()
             For lIndex = 0 To pPlaylist.count - 1
                 lMediaItem = pPlaylist.Item(lIndex)
                 lListViewItem = New ListViewItem(lIndex + 1)
                 lListViewItem.SubItems.Add(lMediaItem.name)
                 lListViewItem.SubItems.Add(lMediaItem.getItemInfo("UserCustom1")) '///// track volume ///////
                 lListViewItem.SubItems.Add(lMediaItem.durationString)
-                ltrackvolume = "" '///// play next mode //////
-                ltrackvolumevalue = "" '///// key code //////
+                lPlayNextMode = "" '///// play next mode //////
+                lKeyCode = "" '///// key code //////
                 ' UserCustom2 holds either just the play-next mode or "mode|key code". For example
                 ' "1|75" shows "Yes" and "75", and "0" alone shows "No" with an empty key code
                 ' column.
-                lMediaName = lMediaItem.getItemInfo("UserCustom2") '///// play next mode | key code //////
-                If lMediaName.Length > 0 Then
-                    If InStr(lMediaName, "|") = 0 Then
-                        ltrackvolume = lMediaName
+                lPlayNextAndKeyCode = lMediaItem.getItemInfo("UserCustom2") '///// play next mode | key code //////
+                If lPlayNextAndKeyCode.Length > 0 Then
+                    If InStr(lPlayNextAndKeyCode, "|") = 0 Then
+                        lPlayNextMode = lPlayNextAndKeyCode
                     Else
-                        ltrackvolumesplit = Split(lMediaName, "|")
-                        ltrackvolume = ltrackvolumesplit(0)
-                        ltrackvolumevalue = ltrackvolumesplit(1)
+                        lPlayNextAndKeyCodeParts = Split(lPlayNextAndKeyCode, "|")
+                        lPlayNextMode = lPlayNextAndKeyCodeParts(0)
+                        lKeyCode = lPlayNextAndKeyCodeParts(1)
                     End If
 
                 End If
                 ' Only "", "1" and "0" add a column here. Any other flag adds nothing, so the
                 ' value lands one column to the left.
-                If ltrackvolume = "" Then
+                If lPlayNextMode = "" Then
                     lListViewItem.SubItems.Add("")
-                ElseIf ltrackvolume = "1" Then
+                ElseIf lPlayNextMode = "1" Then
                     lListViewItem.SubItems.Add("Yes")
-                ElseIf ltrackvolume = "0" Then
+                ElseIf lPlayNextMode = "0" Then
                     lListViewItem.SubItems.Add("No")
                 End If
-                lListViewItem.SubItems.Add(ltrackvolumevalue)
-                livMediaList2.Items.Add(lListViewItem)
+                lListViewItem.SubItems.Add(lKeyCode)
+                livMediaList.Items.Add(lListViewItem)
 
                 ' Index 98 is the 99th row, so the list never shows more than 99 tracks even when
                 ' the playlist is longer.
@@ -68,13 +68,13 @@ Partial Public Class frmSettings
             Next
 
             ' Highlight currenty played item:
-            If livMediaList2.Items.Count > 0 AndAlso myMediaPlayer.CurrentTrackNo <= livMediaList2.Items.Count Then
+            If livMediaList.Items.Count > 0 AndAlso myMediaPlayer.CurrentTrackNo <= livMediaList.Items.Count Then
                 ' CurrentTrackNo is 1-based. Values below 1 mean no track, so the first row is
                 ' selected instead. A track past the listed rows selects none.
                 If myMediaPlayer.CurrentTrackNo >= 1 Then
-                    livMediaList2.Items(myMediaPlayer.CurrentTrackNo - 1).Selected = True
+                    livMediaList.Items(myMediaPlayer.CurrentTrackNo - 1).Selected = True
                 Else
-                    livMediaList2.Items(0).Selected = True
+                    livMediaList.Items(0).Selected = True
                 End If
             End If
 
@@ -85,26 +85,26 @@ Partial Public Class frmSettings
         End Try
     End Sub
 
-    Private Sub livMediaList2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livMediaList2.DoubleClick
+    Private Sub livMediaList2_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livMediaList.DoubleClick
     End Sub
 
     ''' <summary>
     ''' Selecting a row makes it the player's current track, which the delete and move buttons rely
     ''' on.
     ''' </summary>
-    Private Sub livMediaList2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livMediaList2.SelectedIndexChanged
+    Private Sub livMediaList2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles livMediaList.SelectedIndexChanged
         Try
-            If livMediaList2.SelectedIndices.Count > 0 Then
+            If livMediaList.SelectedIndices.Count > 0 Then
 
                 ' The track is only reassigned when it differs, so reselecting the playing row
                 ' does not set the same track again.
-                If livMediaList2.SelectedIndices.Item(0) <> (myMediaPlayer.CurrentTrackNo - 1) Then
-                    myMediaPlayer.CurrentTrackNo = livMediaList2.SelectedIndices.Item(0) + 1
+                If livMediaList.SelectedIndices.Item(0) <> (myMediaPlayer.CurrentTrackNo - 1) Then
+                    myMediaPlayer.CurrentTrackNo = livMediaList.SelectedIndices.Item(0) + 1
                 End If
 
                 ' Only one of the set and remove buttons is shown at a time, chosen by whether
                 ' column 2 of the selected row holds text.
-                If livMediaList2.SelectedItems(0).SubItems(2).Text.Length > 0 Then
+                If livMediaList.SelectedItems(0).SubItems(2).Text.Length > 0 Then
                     btnRemoveTrackVolume.Enabled = True
                     btnRemoveTrackVolume.Visible = True
                     btnSetTrackVolume.Visible = False
@@ -279,10 +279,10 @@ Partial Public Class frmSettings
                     myMediaPlayer.CoreMediaPlayer.currentPlaylist.appendItem(lMedia)
                     ' Resetting to 0 makes the reload select the first row.
                     myMediaPlayer.CurrentTrackNo = 0
-                ElseIf livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices.Count > 0 Then
+                ElseIf livMediaList.SelectedItems.Count > 0 AndAlso livMediaList.SelectedIndices.Count > 0 Then
                     ' Inserts right after the selected row, in the chosen order. Selected index 2
                     ' (track 3) inserts at index 3, the next file at index 4.
-                    myMediaPlayer.CoreMediaPlayer.currentPlaylist.insertItem(livMediaList2.SelectedIndices(0) + 1 + lInserted, lMedia)
+                    myMediaPlayer.CoreMediaPlayer.currentPlaylist.insertItem(livMediaList.SelectedIndices(0) + 1 + lInserted, lMedia)
                     lInserted += 1
                 Else
                     myMediaPlayer.CoreMediaPlayer.currentPlaylist.appendItem(lMedia)
@@ -306,7 +306,7 @@ Partial Public Class frmSettings
     ''' </summary>
     Private Sub btnDeleteFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteFile.Click
         Try
-            If livMediaList2.SelectedItems.Count > 0 Then
+            If livMediaList.SelectedItems.Count > 0 Then
                 Dim lDeleteIndex As Integer = myMediaPlayer.CurrentTrackNo - 1
 
                 myMediaPlayer.StopTrack()
@@ -316,7 +316,7 @@ Partial Public Class frmSettings
                 ' The count is from before the reload. The previous track becomes current:
                 ' deleting track 4 makes track 3 current, and deleting track 1 keeps track 1.
                 ' Deleting the only track sets 0.
-                If livMediaList2.Items.Count > 1 Then
+                If livMediaList.Items.Count > 1 Then
                     If lDeleteIndex > 0 Then lDeleteIndex = lDeleteIndex - 1
                     myMediaPlayer.CurrentTrackNo = lDeleteIndex + 1
                 Else
@@ -334,7 +334,7 @@ Partial Public Class frmSettings
         Try
             ' The guard keeps the target index at 0 or more. Moving track 5 moves index 4 to 3 and
             ' track number 4 follows it.
-            If livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices(0) > 0 Then
+            If livMediaList.SelectedItems.Count > 0 AndAlso livMediaList.SelectedIndices(0) > 0 Then
                 myMediaPlayer.StopTrack()
                 myMediaPlayer.CoreMediaPlayer.currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
                 myMediaPlayer.CoreMediaPlayer.currentPlaylist.moveItem(myMediaPlayer.CurrentTrackNo - 1, myMediaPlayer.CurrentTrackNo - 2)
@@ -350,7 +350,7 @@ Partial Public Class frmSettings
         Try
             ' The guard stops the last row from moving past the end. Moving track 2 moves index 1
             ' to 2 and track number 3 follows it.
-            If livMediaList2.SelectedItems.Count > 0 AndAlso livMediaList2.SelectedIndices(0) < livMediaList2.Items.Count - 1 Then
+            If livMediaList.SelectedItems.Count > 0 AndAlso livMediaList.SelectedIndices(0) < livMediaList.Items.Count - 1 Then
                 myMediaPlayer.StopTrack()
                 myMediaPlayer.CoreMediaPlayer.currentPlaylist = m_CurrentPlaylistCollection.Item(myMediaPlayer.CurrentPlaylistIndex)
                 myMediaPlayer.CoreMediaPlayer.currentPlaylist.moveItem(myMediaPlayer.CurrentTrackNo - 1, myMediaPlayer.CurrentTrackNo)

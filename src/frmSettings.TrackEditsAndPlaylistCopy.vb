@@ -34,23 +34,23 @@ Partial Public Class frmSettings
 
     Private Sub btnSetTrackVolume_Click(sender As System.Object, e As System.EventArgs) Handles btnSetTrackVolume.Click
         Try
-            If (livMediaList2.SelectedIndices.Count > 0) Then
+            If (livMediaList.SelectedIndices.Count > 0) Then
                 ' The source URL identifies the file. The same file can appear several times in
                 ' the playlist, and every row showing it is updated below.
-                Dim strSelectedMediaFile As String = m_CurrentPlaylist(livMediaList2.SelectedIndices(0)).sourceURL()
+                Dim strSelectedMediaFile As String = m_CurrentPlaylist(livMediaList.SelectedIndices(0)).sourceURL()
                 myMediaPlayer.SetTrackVolume(False)
                 ' The cell shows whatever UserCurrentVolume holds after SetTrackVolume(False)
                 ' returns.
                 Dim strVolume As String = My.Settings.UserCurrentVolume
 
 
-                livMediaList2.SelectedItems(0).SubItems(2).Text = strVolume
+                livMediaList.SelectedItems(0).SubItems(2).Text = strVolume
 
                 ' Every entry with the same source URL gets the same volume text. Index 99 and
                 ' above are skipped; the songlist window also stops at index 98.
                 For intIndex = 0 To (m_CurrentPlaylist.count() - 1)
                     If (m_CurrentPlaylist(intIndex).sourceURL = strSelectedMediaFile) Then
-                        If (intIndex < 99) Then livMediaList2.Items(intIndex).SubItems(2).Text = strVolume
+                        If (intIndex < 99) Then livMediaList.Items(intIndex).SubItems(2).Text = strVolume
                     End If
                 Next
 
@@ -65,22 +65,22 @@ Partial Public Class frmSettings
 
     Private Sub btnRemoveTrackVolume_Click(sender As System.Object, e As System.EventArgs) Handles btnRemoveTrackVolume.Click
         Try
-            If (livMediaList2.SelectedIndices.Count > 0) Then
+            If (livMediaList.SelectedIndices.Count > 0) Then
                 Dim strVolume As String = String.Empty
-                Dim strSelectedMediaFile As String = m_CurrentPlaylist(livMediaList2.SelectedIndices(0)).sourceURL()
+                Dim strSelectedMediaFile As String = m_CurrentPlaylist(livMediaList.SelectedIndices(0)).sourceURL()
 
                 ' SetTrackVolume(True) is called only when a volume is shown. An empty cell still
                 ' gets the cell and buttons reset.
-                If (livMediaList2.SelectedItems(0).SubItems(2).Text.Length > 0) Then
+                If (livMediaList.SelectedItems(0).SubItems(2).Text.Length > 0) Then
                     myMediaPlayer.SetTrackVolume(True)
                 End If
-                livMediaList2.SelectedItems(0).SubItems(2).Text = strVolume
+                livMediaList.SelectedItems(0).SubItems(2).Text = strVolume
 
                 ' Clears the volume text on every row of the same file, within the same 99-row
                 ' limit as setting it.
                 For intIndex = 0 To (m_CurrentPlaylist.count() - 1)
                     If (m_CurrentPlaylist(intIndex).sourceURL = strSelectedMediaFile) Then
-                        If (intIndex < 99) Then livMediaList2.Items(intIndex).SubItems(2).Text = strVolume
+                        If (intIndex < 99) Then livMediaList.Items(intIndex).SubItems(2).Text = strVolume
                     End If
                 Next
 
@@ -95,17 +95,17 @@ Partial Public Class frmSettings
 
     Private Sub btnSwitchAutoPlay_Click(sender As System.Object, e As System.EventArgs) Handles btnSwitchAutoPlay.Click
         Try
-            If (livMediaList2.SelectedIndices.Count > 0) Then
+            If (livMediaList.SelectedIndices.Count > 0) Then
                 ' Only "", "1" and "0" map to a cell text, the same as in the songlist window. Any
                 ' other result leaves the cell unchanged.
                 Dim strPlayNextMode As String = myMediaPlayer.SetTrackPlayNextMode()
 
                 If (strPlayNextMode = "") Then
-                    livMediaList2.SelectedItems(0).SubItems(4).Text = ""
+                    livMediaList.SelectedItems(0).SubItems(4).Text = ""
                 ElseIf (strPlayNextMode = "1") Then
-                    livMediaList2.SelectedItems(0).SubItems(4).Text = "Yes"
+                    livMediaList.SelectedItems(0).SubItems(4).Text = "Yes"
                 ElseIf (strPlayNextMode = "0") Then
-                    livMediaList2.SelectedItems(0).SubItems(4).Text = "No"
+                    livMediaList.SelectedItems(0).SubItems(4).Text = "No"
                 End If
             End If
         Catch ex As Exception
@@ -117,8 +117,8 @@ Partial Public Class frmSettings
         Try
             Dim bolKeycodeValid As Boolean = False
 
-            If (livMediaList2.SelectedIndices.Count > 0) Then
-                Dim strSourceKeyCode As String = livMediaList2.SelectedItems(0).SubItems(5).Text
+            If (livMediaList.SelectedIndices.Count > 0) Then
+                Dim strSourceKeyCode As String = livMediaList.SelectedItems(0).SubItems(5).Text
                 Dim strKeyCode As String = ""
 
                 ' Re-prompts until the entry is accepted or the dialog is cancelled.
@@ -133,12 +133,12 @@ Partial Public Class frmSettings
                         ' An empty entry clears the key code without validation.
                         If (strKeyCode = "") Then
                             myMediaPlayer.SetTrackKeyCode(strKeyCode)
-                            livMediaList2.SelectedItems(0).SubItems(5).Text = strKeyCode
+                            livMediaList.SelectedItems(0).SubItems(5).Text = strKeyCode
                             bolKeycodeValid = True
                         Else
                             If (ValidateKeyCodes(strKeyCode) = True) Then
                                 myMediaPlayer.SetTrackKeyCode(strKeyCode)
-                                livMediaList2.SelectedItems(0).SubItems(5).Text = strKeyCode
+                                livMediaList.SelectedItems(0).SubItems(5).Text = strKeyCode
                                 bolKeycodeValid = True
                             Else
                                 ' A rejected entry is shown again as the default in the next

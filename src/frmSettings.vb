@@ -30,7 +30,7 @@ Partial Public Class frmSettings
     Friend WithEvents txtPlaylist3 As System.Windows.Forms.Label
     Friend WithEvents lblVolume3 As System.Windows.Forms.Label
     Friend WithEvents lblTrack3 As System.Windows.Forms.Label
-    Friend WithEvents blbPlaylist3 As System.Windows.Forms.Label
+    Friend WithEvents lblPlaylist3 As System.Windows.Forms.Label
     Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
     Friend WithEvents btnSwitchAutoPlay As System.Windows.Forms.Button
     Friend WithEvents btnCopyPlaylist As System.Windows.Forms.Button
@@ -185,7 +185,7 @@ Partial Public Class frmSettings
             livPlaylists.Items.Clear()
             ' The track list is cleared along with the playlists, since the old selection no
             ' longer applies to the reloaded rows.
-            livMediaList2.Items.Clear()
+            livMediaList.Items.Clear()
 
             ' Numbering is one-based for display only. Rows are added in collection order from
             ' index 0, so a row's listview index equals its index in m_CurrentPlaylistCollection,
@@ -264,7 +264,7 @@ Partial Public Class frmSettings
                 m_CurrentPlaylist = m_CurrentPlaylistCollection.Item(livPlaylists.SelectedIndices(0))
 
                 ' Clear the previous tracks
-                livMediaList2.Items.Clear()
+                livMediaList.Items.Clear()
 
                 ' Load the files in the list
                 LoadFiles(m_CurrentPlaylist)

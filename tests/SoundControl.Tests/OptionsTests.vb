@@ -70,8 +70,8 @@ Public Class OptionsTests
 
                    frm.livPlaylists.Items(2).Selected = True
                    Assert.Equal("List 3", Ui.Player.CurrentPlaylist.name)
-                   Assert.Equal({"1;Shown;70;01:30;Yes;VK_A", "2;Plain;;00:30;;"}, Rows(frm.livMediaList2))
-                   Assert.True(frm.livMediaList2.Items(0).Selected)
+                   Assert.Equal({"1;Shown;70;01:30;Yes;VK_A", "2;Plain;;00:30;;"}, Rows(frm.livMediaList))
+                   Assert.True(frm.livMediaList.Items(0).Selected)
                    Assert.Equal(70, Ui.Wmp.settings.volume)
                    Assert.Equal("03", Ui.Panel.txtPlaylist.Text)
                End Sub)
@@ -95,7 +95,7 @@ Public Class OptionsTests
                    Assert.Equal("My Playlist 2", Ui.Player.CurrentPlaylist.name)
                    Assert.Equal("4;My Playlist 2", Rows(frm.livPlaylists).Last())
                    Assert.True(frm.livPlaylists.Items(3).Selected)
-                   Assert.Equal({"1;T1;;01:00;;", "2;T2;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;T1;;01:00;;", "2;T2;;01:00;;"}, Rows(frm.livMediaList))
                End Sub)
     End Sub
 
@@ -108,7 +108,7 @@ Public Class OptionsTests
                    Ui.AnswerText("Mp3")
                    Ui.AnswerFiles("M.mp3", "T1.wav")
                    frm.btnAddPlaylist.PerformClick()
-                   Assert.Equal({"1;M;;00:02;;", "2;T1;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;M;;00:02;;", "2;T1;;01:00;;"}, Rows(frm.livMediaList))
 
                    frm.cmbAutoPlayNext.SelectedIndex = 1
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cStart)
@@ -154,7 +154,7 @@ Public Class OptionsTests
                    Assert.Equal(3, Ui.Messages.Where(Function(m) m.StartsWith("New playlist")).Count())
                    Assert.Equal("My Copy 2", Ui.Player.CurrentPlaylist.name)
                    Assert.True(frm.livPlaylists.Items(3).Selected)
-                   Assert.Equal({"1;T1;;01:00;;", "2;T2;;01:00;;", "3;T3;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;T1;;01:00;;", "2;T2;;01:00;;", "3;T3;;01:00;;"}, Rows(frm.livMediaList))
                End Sub)
     End Sub
 
@@ -167,12 +167,12 @@ Public Class OptionsTests
                    File.Move(Ui.Wav("A", 30), Path.Combine(strOther, "A.wav"))
                    File.Move(Ui.Wav("B", 30), Path.Combine(strOther, "B.wav"))
                    Dim frm As frmSettings = Ui.OpenOptions()
-                   frm.livMediaList2.Items(1).Selected = True
+                   frm.livMediaList.Items(1).Selected = True
                    Ui.AnswerFiles("Other/A.wav", "Other/B.wav")
                    frm.btnAddFile.PerformClick()
 
                    Assert.Equal(strOther & Path.DirectorySeparatorChar, My.Settings.ImportPath)
-                   Assert.Equal({"1;T1;;01:00;;", "2;T2;;01:00;;", "3;A;;00:30;;", "4;B;;00:30;;", "5;T3;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;T1;;01:00;;", "2;T2;;01:00;;", "3;A;;00:30;;", "4;B;;00:30;;", "5;T3;;01:00;;"}, Rows(frm.livMediaList))
                End Sub)
     End Sub
 
@@ -188,10 +188,10 @@ Public Class OptionsTests
                    Assert.Equal("Empty", Ui.Player.CurrentPlaylist.name)
 
                    frm.livPlaylists.Items(0).Selected = True
-                   frm.livMediaList2.Items(0).Selected = True
+                   frm.livMediaList.Items(0).Selected = True
                    Ui.AnswerFiles("A.wav")
                    frm.btnAddFile.PerformClick()
-                   Assert.Equal({"1;T1;;01:00;;", "2;A;;00:30;;", "3;T2;;01:00;;", "4;T3;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;T1;;01:00;;", "2;A;;00:30;;", "3;T2;;01:00;;", "4;T3;;01:00;;"}, Rows(frm.livMediaList))
                End Sub)
     End Sub
 
@@ -200,12 +200,12 @@ Public Class OptionsTests
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    Dim frm As frmSettings = Ui.OpenOptions()
-                   frm.livMediaList2.Items(1).Selected = True
+                   frm.livMediaList.Items(1).Selected = True
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cStart)
                    frm.btnUp.PerformClick()
                    Assert.NotEqual(WMPLib.WMPPlayState.wmppsPlaying, Ui.Wmp.playState)
-                   Assert.Equal({"1;T2;;01:00;;", "2;T1;;01:00;;", "3;T3;;01:00;;"}, Rows(frm.livMediaList2))
-                   Assert.True(frm.livMediaList2.Items(0).Selected)
+                   Assert.Equal({"1;T2;;01:00;;", "2;T1;;01:00;;", "3;T3;;01:00;;"}, Rows(frm.livMediaList))
+                   Assert.True(frm.livMediaList.Items(0).Selected)
                    Assert.Equal("T2", Ui.Wmp.currentMedia.name)
                    frm.btnUp.PerformClick()
                    Assert.Equal("T2", Ui.Player.CurrentPlaylist.Item(0).name)
@@ -214,18 +214,18 @@ Public Class OptionsTests
                    frm.btnDown.PerformClick()
                    frm.btnDown.PerformClick()
                    Assert.Equal({"T1", "T3", "T2"}, Enumerable.Range(0, 3).Select(Function(i) Ui.Player.CurrentPlaylist.Item(i).name))
-                   Assert.True(frm.livMediaList2.Items(2).Selected)
+                   Assert.True(frm.livMediaList.Items(2).Selected)
 
                    frm.btnDeleteFile.PerformClick()
-                   Assert.Equal({"1;T1;;01:00;;", "2;T3;;01:00;;"}, Rows(frm.livMediaList2))
-                   Assert.True(frm.livMediaList2.Items(1).Selected)
+                   Assert.Equal({"1;T1;;01:00;;", "2;T3;;01:00;;"}, Rows(frm.livMediaList))
+                   Assert.True(frm.livMediaList.Items(1).Selected)
                    Assert.Equal(2, Ui.Player.CurrentTrackNo)
 
                    ' The row follows a track chosen by the remote, and Delete removes that one.
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cSkipPrevious)
-                   Assert.True(frm.livMediaList2.Items(0).Selected)
+                   Assert.True(frm.livMediaList.Items(0).Selected)
                    frm.btnDeleteFile.PerformClick()
-                   Assert.Equal({"1;T3;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;T3;;01:00;;"}, Rows(frm.livMediaList))
                End Sub)
     End Sub
 
@@ -236,7 +236,7 @@ Public Class OptionsTests
                    Ui.Panel.btnSonglist.PerformClick()
                    Dim frmList As frmSonglist = Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last()
                    Dim frm As frmSettings = Ui.OpenOptions()
-                   frm.livMediaList2.Items(2).Selected = True
+                   frm.livMediaList.Items(2).Selected = True
                    frm.btnDeleteFile.PerformClick()
                    Ui.Pump(100)
                    Assert.Equal({"1;T1;;01:00;", "2;T2;;01:00;"}, Rows(frmList.livSonglist))
@@ -273,22 +273,22 @@ Public Class OptionsTests
                    Ui.AddPlaylist("List 3", strV1, Ui.Wav("V2", 60), strV1)
                    Dim frm As frmSettings = Ui.OpenOptions()
                    frm.livPlaylists.Items(2).Selected = True
-                   frm.livMediaList2.Items(2).Selected = True
+                   frm.livMediaList.Items(2).Selected = True
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cVolumeUp)
                    frm.btnSetTrackVolume.PerformClick()
-                   Assert.Equal({"1;V1;55;01:00;;", "2;V2;;01:00;;", "3;V1;55;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;V1;55;01:00;;", "2;V2;;01:00;;", "3;V1;55;01:00;;"}, Rows(frm.livMediaList))
                    Assert.True(frm.btnRemoveTrackVolume.Visible)
 
                    ' V2 plays at the default volume, V1 at its own; removing that brings back the default.
-                   frm.livMediaList2.Items(1).Selected = True
+                   frm.livMediaList.Items(1).Selected = True
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cVolumeDown)
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cVolumeDown)
                    Assert.True(frm.btnSetTrackVolume.Visible)
-                   frm.livMediaList2.Items(0).Selected = True
+                   frm.livMediaList.Items(0).Selected = True
                    Assert.Equal(55, Ui.Wmp.settings.volume)
                    Assert.True(frm.btnRemoveTrackVolume.Visible)
                    frm.btnRemoveTrackVolume.PerformClick()
-                   Assert.Equal({"1;V1;;01:00;;", "2;V2;;01:00;;", "3;V1;;01:00;;"}, Rows(frm.livMediaList2))
+                   Assert.Equal({"1;V1;;01:00;;", "2;V2;;01:00;;", "3;V1;;01:00;;"}, Rows(frm.livMediaList))
                    Assert.Equal(45, Ui.Wmp.settings.volume)
                    Assert.True(frm.btnSetTrackVolume.Visible)
                End Sub)
@@ -302,7 +302,7 @@ Public Class OptionsTests
                    Dim frm As frmSettings = Ui.OpenOptions()
                    For Each strMode As String In {"Yes|1|VK_A", "No|0|VK_A", "||VK_A"}
                        frm.btnSwitchAutoPlay.PerformClick()
-                       Assert.Equal(strMode, frm.livMediaList2.Items(0).SubItems(4).Text & "|" & Media(Ui.Player.CurrentPlaylist, 0).getItemInfo("UserCustom2"))
+                       Assert.Equal(strMode, frm.livMediaList.Items(0).SubItems(4).Text & "|" & Media(Ui.Player.CurrentPlaylist, 0).getItemInfo("UserCustom2"))
                    Next
                End Sub)
     End Sub
@@ -312,10 +312,10 @@ Public Class OptionsTests
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    Dim frm As frmSettings = Ui.OpenOptions()
-                   frm.livMediaList2.Items(1).Selected = True
+                   frm.livMediaList.Items(1).Selected = True
                    Ui.AnswerText(" control + vk_c ")
                    frm.btnSetKeyCode.PerformClick()
-                   Assert.Equal("CONTROL+VK_C", frm.livMediaList2.Items(1).SubItems(5).Text)
+                   Assert.Equal("CONTROL+VK_C", frm.livMediaList.Items(1).SubItems(5).Text)
                    Assert.Equal("|CONTROL+VK_C", Media(Ui.Player.CurrentPlaylist, 1).getItemInfo("UserCustom2"))
 
                    Ui.Messages.Clear()
@@ -324,7 +324,7 @@ Public Class OptionsTests
                    Ui.AnswerText("")
                    frm.btnSetKeyCode.PerformClick()
                    Assert.Equal({"Play Track: CONTROL+VK_C", "Options: Keycode combination VK_C and NOKEY not recognized!", "Play Track: VK_C,NOKEY"}, Ui.Messages)
-                   Assert.Equal("", frm.livMediaList2.Items(1).SubItems(5).Text)
+                   Assert.Equal("", frm.livMediaList.Items(1).SubItems(5).Text)
                    Assert.Equal("|", Media(Ui.Player.CurrentPlaylist, 1).getItemInfo("UserCustom2"))
                End Sub)
     End Sub

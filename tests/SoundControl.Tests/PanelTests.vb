@@ -100,7 +100,7 @@ Public Class PanelTests
         Ui.Run(Sub()
                    Ui.Start(3)
                    Dim frmOptions As frmSettings = Ui.OpenOptions()
-                   frmOptions.livMediaList2.Items(2).Selected = True
+                   frmOptions.livMediaList.Items(2).Selected = True
                    Ui.Panel.btnSonglist.PerformClick()
                    Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().Close()
                    frmOptions.Close()
@@ -112,7 +112,7 @@ Public Class PanelTests
                    Ui.Pump(100)
                    Assert.Empty(Ui.Messages)
                    Ui.Player.Command(clsMediaPlayer.PlayerCommands.cSkipPrevious)
-                   Assert.True(Ui.OpenOptions().livMediaList2.Items(0).Selected)
+                   Assert.True(Ui.OpenOptions().livMediaList.Items(0).Selected)
                    Ui.Panel.btnSonglist.PerformClick()
                    Assert.Equal("Yes", Ui.Panel.OwnedForms.OfType(Of frmSonglist).Last().livSonglist.Items(0).SubItems(4).Text)
                End Sub)
