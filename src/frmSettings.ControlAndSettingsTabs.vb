@@ -347,8 +347,7 @@ Partial Public Class frmSettings
             ' Allow only numbers and backspace to be entered.
             bolNumberEntered = True
 
-            ' 48 to 57 are the top-row digits and 96 to 105 the keypad digits.
-            If e.KeyCode >= 48 AndAlso e.KeyCode <= 57 Or e.KeyCode >= 96 AndAlso e.KeyCode <= 105 Then
+            If e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 Or e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then
                 ' allow number
             ElseIf e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
                 ' Allow Backspace
@@ -431,7 +430,7 @@ ByVal e As System.EventArgs) Handles txtPeakIncrease.LostFocus
 
             bolNumberEntered = True
 
-            If e.KeyCode >= 48 AndAlso e.KeyCode <= 57 Or e.KeyCode >= 96 AndAlso e.KeyCode <= 105 Then
+            If e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.D9 Or e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then
                 ' allow number
             ElseIf e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
                 ' Allow Backspace
