@@ -1,5 +1,5 @@
 ''' <summary>
-''' The player commands (jobs 4 to 13), sent as the remote and the Test buttons send them.
+''' The player commands, sent as the remote and the Test buttons send them.
 ''' </summary>
 Public Class PlayerTests
 
@@ -41,9 +41,9 @@ Public Class PlayerTests
     End Sub
 #End Region
 
-#Region "Jobs"
+#Region "Commands"
     <Fact>
-    Public Sub StartStopPause_Job4()
+    Public Sub StartStopAndPause_ChangeThePlayState()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    Cmd("Start")
@@ -72,7 +72,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Skip_Job5()
+    Public Sub Skip_NextLastPreviousAndFirst()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    Cmd("SkipNext")
@@ -99,7 +99,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Volume_Job6()
+    Public Sub Volume_UpAndDownByTheStepMoveTheDefault()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    My.Settings.ApplicationVolumeStep = 10
@@ -117,7 +117,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Fade_Job7()
+    Public Sub Fade_OutInAndTheToggle()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    My.Settings.ApplicationFadeTime = 1
@@ -151,7 +151,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub FadeOutThenMove_Job8()
+    Public Sub FadeOut_ThenMovesByThePlayNextModeOrAlwaysPlays()
         Ui.Run(Sub()
                    Ui.Start()
                    My.Settings.ApplicationFadeTime = 1
@@ -187,7 +187,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Peak_Job9()
+    Public Sub Peak_AndPeakInPeakOut_RampToThePeakAndBack()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    My.Settings.ApplicationPeakIncrease = 20
@@ -221,7 +221,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Crossfade_Job10()
+    Public Sub Crossfade_HandsOverToTheSecondPlayerWhileLocked()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    My.Settings.ApplicationFadeTime = 1
@@ -252,7 +252,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Lock_Job11()
+    Public Sub Lock_IgnoresEveryOtherCommand()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    Cmd("Lock_Unlock")
@@ -272,7 +272,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub DirectJump_Job12()
+    Public Sub DirectJump_PlaysTheTrackAndReturnsOnTheSecondPress()
         Ui.Run(Sub()
                    Ui.Start(3, 2)
                    Cmd("Start")
@@ -289,7 +289,7 @@ Public Class PlayerTests
     End Sub
 
     <Fact>
-    Public Sub Autoplay_Job13()
+    Public Sub Autoplay_StartsTheNextAndStopsAtTheListEnd()
         Ui.Run(Sub()
                    Ui.Start()
                    My.Settings.ApplicationAutoPlayNext = True
